@@ -1,0 +1,45 @@
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+
+    Private Sub アレンジサークルリストBindingNavigatorSaveItem_Click(sender As System.Object, e As System.EventArgs) Handles アレンジサークルリストBindingNavigatorSaveItem.Click
+        ' Validate commits the cell being edited and EndEdit commits the current row. Without
+        ' both, the last edit would miss the save.
+        Me.Validate()
+        Me.アレンジサークルリストBindingSource.EndEdit()
+        ' UpdateAll writes all added, changed and deleted rows in one call.
+        Me.TableAdapterManager.UpdateAll(Me.Toho_arrange_circle_databaseDataSet)
+
+    End Sub
+
+    Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        Me.アレンジサークルリストTableAdapter.Fill(Me.Toho_arrange_circle_databaseDataSet.アレンジサークルリスト)
+
+
+    End Sub
+
+    Public Sub アレンジサークルリストDataGridView_CellContentClick(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles アレンジサークルリストDataGridView.CellContentClick
+
+        Dim senderGrid As DataGridView = DirectCast(sender, System.Windows.Forms.DataGridView)
+
+
+        ' The check uses the column's Name, not its header text. This column is the link column
+        ' despite its name, so renaming it stops links from opening.
+        If senderGrid.Columns(e.ColumnIndex).Name = "DataGridViewTextBoxColumn5" Then
+            ' In VB a Nothing string compares equal to "", so an unset browser path also falls
+            ' through to the system default.
+            If Open_test <> "" Then
+                ' The chosen browser runs with the cell value as its argument. This relies on the
+                ' click having made the clicked cell current.
+                Process.Start(Open_test, アレンジサークルリストDataGridView.CurrentCell.Value)
+            Else
+                ' With no program given, the shell opens the value with its default handler.
+                Process.Start(アレンジサークルリストDataGridView.CurrentCell.Value)
+            End If
+        End If
+
+
+    End Sub
+
+
+End Class

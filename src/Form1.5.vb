@@ -1,0 +1,87 @@
+Imports System.Data.OleDb
+Imports System
+Imports System.IO
+
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+#Disable Warning BC42105 ' 関数は、すべてのコード パスの値を返すとはかぎりません
+#Disable Warning BC42105 ' 関数は、すべてのコード パスの値を返すとはかぎりません
+
+    Public Sub SearchText_DropDown(sender As System.Object, e As System.EventArgs) Handles circle.Enter
+#Enable Warning BC42105 ' 関数は、すべてのコード パスの値を返すとはかぎりません
+#Enable Warning BC42105 ' 関数は、すべてのコード パスの値を返すとはかぎりません
+        ' The folder must exist before WriteAllText below, which does not create directories. The
+        ' relative path resolves against the current working directory.
+        If System.IO.Directory.Exists(".\search_log") Then
+        Else
+            Dim testDirInfo As DirectoryInfo = New DirectoryInfo(".\search_log")
+            testDirInfo.Create()
+        End If
+        If System.IO.File.Exists(".\search_log/circle.dat") Then
+        Else
+            cc1 = ""
+            System.IO.File.WriteAllText(".\search_log/circle.dat", "", System.Text.Encoding.GetEncoding("Shift-JIS"))
+        End If
+        ' Entries are read from the file only on the first Enter. tl1 stays True afterwards, so
+        ' entering again does not add duplicate items.
+        If tl1 = True Then
+        Else
+            ' Code page 932 is Shift-JIS, the same encoding the file is written with.
+            Dim reader As New StreamReader(".\search_log/circle.dat", System.Text.Encoding.GetEncoding(932))
+            ' Reads line by line until the end, so an empty file adds no items.
+            Do While reader.Peek > -1
+                circle.Items.Add(reader.ReadLine)
+            Loop
+            reader.Close()
+            tl1 = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' tl1 is left True, so the next Enter does not reload the emptied file.
+    ''' </summary>
+    Private Sub ToolStripButton4_Click(sender As System.Object, e As System.EventArgs) Handles circle_clear.Click
+        System.IO.File.WriteAllText(".\search_log/circle.dat", "", System.Text.Encoding.GetEncoding("Shift-JIS"))
+        circle.Items.Clear()
+        cc1 = ""
+        My.Settings.circle__search_log = ""
+        My.Settings.Save()
+    End Sub
+#Disable Warning BC42105 ' 関数は、すべてのコード パスの値を返すとはかぎりません
+#Disable Warning BC42105 ' 関数は、すべてのコード パスの値を返すとはかぎりません
+
+    Public Sub SearchText_DropDown2(sender As System.Object, e As System.EventArgs) Handles genre.Enter
+#Enable Warning BC42105 ' 関数は、すべてのコード パスの値を返すとはかぎりません
+#Enable Warning BC42105 ' 関数は、すべてのコード パスの値を返すとはかぎりません
+        If System.IO.Directory.Exists(".\search_log") Then
+        Else
+            Dim testDirInfo As DirectoryInfo = New DirectoryInfo(".\search_log")
+            testDirInfo.Create()
+        End If
+        If System.IO.File.Exists(".\search_log/genre.dat") Then
+        Else
+            cc2 = ""
+            System.IO.File.WriteAllText(".\search_log/genre.dat", "", System.Text.Encoding.GetEncoding("Shift-JIS"))
+        End If
+        ' Same one-time load as the circle box, guarded by tl2.
+        If tl2 = True Then
+        Else
+            Dim reader As New StreamReader(".\search_log/genre.dat", System.Text.Encoding.GetEncoding(932))
+            Do While reader.Peek > -1
+                genre.Items.Add(reader.ReadLine)
+            Loop
+            reader.Close()
+            tl2 = True
+        End If
+    End Sub
+
+    Private Sub ToolStripButton3_Click(sender As System.Object, e As System.EventArgs) Handles genre_clear.Click
+        System.IO.File.WriteAllText(".\search_log/genre.dat", "", System.Text.Encoding.GetEncoding("Shift-JIS"))
+        genre.Items.Clear()
+        cc2 = ""
+        My.Settings.genre__search_log = ""
+        My.Settings.Save()
+    End Sub
+
+End Class
