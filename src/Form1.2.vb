@@ -826,6 +826,7 @@ Partial Public Class Form1
         Me.DataGridViewTextBoxColumn2.Name = "DataGridViewTextBoxColumn2"
         Me.DataGridViewTextBoxColumn2.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         Me.DataGridViewTextBoxColumn2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.DataGridViewTextBoxColumn2.CellTemplate = New PinCheckBoxCell()
         Me.DataGridViewTextBoxColumn2.Width = 25
         '
         'DataGridViewTextBoxColumn3

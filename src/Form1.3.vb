@@ -6,6 +6,8 @@ Partial Public Class Form1
         ' Validate commits the cell being edited and EndEdit commits the current row. Without
         ' both, the last edit would miss the save.
         Me.Validate()
+        ' Mono's Validate does nothing, so the grid commits the cell being edited itself.
+        Me.アレンジサークルリストDataGridView.EndEdit()
         Me.アレンジサークルリストBindingSource.EndEdit()
         ' UpdateAll writes all added, changed and deleted rows in one call.
         Me.TableAdapterManager.UpdateAll(Me.Toho_arrange_circle_databaseDataSet)

@@ -153,6 +153,9 @@ Partial Public Class Form1
 
     Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
         アレンジサークルリストBindingSource.AddNew()
+        ' Mono's BindingSource.AddNew leaves Position where it was; the new row must be current so
+        ' that EndEdit commits it.
+        アレンジサークルリストBindingSource.MoveLast()
         Form6.アレンジサークルリストBindingSource.AddNew()
         ' The filter uses the current value of new_row_ct, and the decrement below makes the next
         ' new entry filter on the next lower number.

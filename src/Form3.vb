@@ -52,9 +52,10 @@ Public Class Form3
                 err_str += "「memo」"
             End If
             If err <> True Then
-                ' Validate and EndEdit push the pending text box values into the DataSet row.
-                ' Without them, UpdateAll would not write the latest edit.
-                Me.Validate()
+                ' ValidateChildren and EndEdit push the pending text box values into the DataSet
+                ' row (Mono's Validate does nothing). Without them, UpdateAll would not write the
+                ' latest edit.
+                Me.ValidateChildren()
                 Me.アレンジサークルリストBindingSource.EndEdit()
                 Me.TableAdapterManager.UpdateAll(Me.Toho_arrange_circle_databaseDataSet)
                 Dim j As Integer

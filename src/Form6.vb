@@ -112,7 +112,7 @@ Public Class Form6
 
                 Form1.Validate()
                 Form1.アレンジサークルリストBindingSource.EndEdit()
-                Form1.TableAdapterManager.UpdateAll(Me.Toho_arrange_circle_databaseDataSet)
+                Form1.TableAdapterManager.UpdateAll(Form1.Toho_arrange_circle_databaseDataSet)
                 Form1.Refresh()
 
                 Me.Close()
