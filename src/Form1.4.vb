@@ -266,10 +266,10 @@ Partial Public Class Form1
                 アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & circle_esc_test & genre_esc
 
             ElseIf genre.Text = "" AndAlso original.SelectedIndex = -1 AndAlso Vocal.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL" & circle_esc_test & " and Vocal Like'" & Vocal.Text & "'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL" & circle_esc_test & " and Vocal IS NULL"
 
             ElseIf genre.Text = "" AndAlso original.SelectedIndex = 0 AndAlso Vocal.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL" & circle_esc_test & " and Vocal Like'" & Vocal.Text & "'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL" & circle_esc_test & " and Vocal IS NULL"
 
             ElseIf genre.Text = "" AndAlso original.SelectedIndex = -1 Then
                 アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "'" & circle_esc_test & " and Vocal Like'" & Vocal.Text & "'"
@@ -278,10 +278,10 @@ Partial Public Class Form1
                 アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "'" & circle_esc_test & " and Vocal Like'" & Vocal.Text & "'"
 
             ElseIf genre.Text = "" AndAlso Vocal.SelectedIndex = -1 AndAlso original.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 IS NULL" & circle_esc_test & " and 原曲アレンジの程度 Like'" & original.Text & "'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 IS NULL" & circle_esc_test & " and 原曲アレンジの程度 IS NULL"
 
             ElseIf genre.Text = "" AndAlso Vocal.SelectedIndex = 0 AndAlso original.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 IS NULL" & circle_esc_test & " and 原曲アレンジの程度 Like'" & original.Text & "'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 IS NULL" & circle_esc_test & " and 原曲アレンジの程度 IS NULL"
 
             ElseIf genre.Text = "" AndAlso Vocal.SelectedIndex = -1 Then
                 アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'" & circle_esc_test & " and 原曲アレンジの程度 Like'*" & original.Text & "*'"
@@ -315,7 +315,7 @@ Partial Public Class Form1
 
             ElseIf circle.Text = "" AndAlso genre.Text = "" AndAlso Vocal.SelectedIndex = 1 AndAlso original.SelectedIndex = 1 Then
                 アレンジサークルリストBindingSource.Filter = "Vocal IS NULL and 原曲アレンジの程度 IS NULL"
-            ElseIf circle.Text = "" AndAlso genre.Text = "" AndAlso Vocal.SelectedIndex = 1 AndAlso original.SelectedIndex = 1 Then
+            ElseIf circle.Text = "" AndAlso genre.Text = "" AndAlso Vocal.SelectedIndex = 1 Then
                 アレンジサークルリストBindingSource.Filter = "Vocal IS NULL and 原曲アレンジの程度 Like'*" & original.Text & "*'"
 
             ElseIf circle.Text = "" AndAlso genre.Text = "" AndAlso original.SelectedIndex = 1 Then

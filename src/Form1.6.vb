@@ -235,17 +235,17 @@ Partial Public Class Form1
             ' text boxes are empty, both lists are at 1 or above. Branches are tested in order, so
             ' the genre-empty and circle-empty groups must stay ahead of the combined ones.
             If genre.Text = "" And original.SelectedIndex = -1 And Vocal.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL" & circle_esc_test & " and Vocal Like'" & Vocal.Text & "'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL" & circle_esc_test & " and Vocal IS NULL"
             ElseIf genre.Text = "" And original.SelectedIndex = 0 And Vocal.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL" & circle_esc_test & " and Vocal Like'" & Vocal.Text & "'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL" & circle_esc_test & " and Vocal IS NULL"
             ElseIf genre.Text = "" And original.SelectedIndex = -1 Then
                 アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "'" & circle_esc_test & " and Vocal Like'" & Vocal.Text & "'"
             ElseIf genre.Text = "" And original.SelectedIndex = 0 Then
                 アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "'" & circle_esc_test & " and Vocal Like'" & Vocal.Text & "'"
             ElseIf genre.Text = "" And Vocal.SelectedIndex = -1 And original.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 IS NULL" & circle_esc_test & " and 原曲アレンジの程度 Like'" & original.Text & "'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 IS NULL" & circle_esc_test & " and 原曲アレンジの程度 IS NULL"
             ElseIf genre.Text = "" And Vocal.SelectedIndex = 0 And original.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 IS NULL" & circle_esc_test & " and 原曲アレンジの程度 Like'" & original.Text & "'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 IS NULL" & circle_esc_test & " and 原曲アレンジの程度 IS NULL"
             ElseIf genre.Text = "" And Vocal.SelectedIndex = -1 Then
                 アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'" & circle_esc_test & " and 原曲アレンジの程度 Like'*" & original.Text & "*'"
             ElseIf genre.Text = "" And Vocal.SelectedIndex = 0 Then
