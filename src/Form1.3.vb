@@ -14,6 +14,13 @@ Partial Public Class Form1
 
     End Sub
 
+    ' Mono's BindingNavigator does not read its position box, so Enter there moves to the typed row.
+    Private Sub BindingNavigatorPositionItem_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles BindingNavigatorPositionItem.KeyDown
+        If e.KeyCode = Keys.Enter AndAlso IsNumeric(BindingNavigatorPositionItem.Text) Then
+            Me.アレンジサークルリストBindingSource.Position = CInt(BindingNavigatorPositionItem.Text) - 1
+        End If
+    End Sub
+
     Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.アレンジサークルリストTableAdapter.Fill(Me.Toho_arrange_circle_databaseDataSet.アレンジサークルリスト)
 

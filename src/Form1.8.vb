@@ -67,6 +67,11 @@ Partial Public Class Form1
             アレンジサークルリストDataGridView.Columns(2).Frozen = True
             col_num = 2
 
+        ElseIf freeze_check.Text = "ふりがな" Then
+            アレンジサークルリストDataGridView.Columns(col_num).Frozen = False
+            アレンジサークルリストDataGridView.Columns(3).Frozen = True
+            col_num = 3
+
         ElseIf freeze_check.Text = "URL" Then
             アレンジサークルリストDataGridView.Columns(col_num).Frozen = False
             アレンジサークルリストDataGridView.Columns(4).Frozen = True

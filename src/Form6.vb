@@ -113,6 +113,8 @@ Public Class Form6
                 Form1.Validate()
                 Form1.アレンジサークルリストBindingSource.EndEdit()
                 Form1.TableAdapterManager.UpdateAll(Form1.Toho_arrange_circle_databaseDataSet)
+                ' Mono's grid shows the committed new row twice until its list is reset.
+                Form1.アレンジサークルリストBindingSource.ResetBindings(False)
                 Form1.Refresh()
 
                 Me.Close()
@@ -133,8 +135,8 @@ Public Class Form6
 
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
 
-        ' This removes the last row of Form1's grid, whichever row that is.
-        Form1.アレンジサークルリストDataGridView.Rows.RemoveAt(Form1.アレンジサークルリストDataGridView.Rows.Count - 1)
+        ' This drops the pending new row of Form1's grid (Mono's Rows.RemoveAt would commit it).
+        Form1.アレンジサークルリストBindingSource.CancelEdit()
 
         Me.Close()
     End Sub
