@@ -179,6 +179,7 @@ Public Class Form2
 
         '既定のブラウザをSettingに書き込み
         Form1.Open_test = TextBox1.Text
+        Form3.Open_test = TextBox1.Text
         ' The text is saved as is, even when it is empty.
         My.Settings.Open_URL = TextBox1.Text
         My.Settings.Save()

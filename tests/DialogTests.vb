@@ -112,12 +112,15 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Public Sub DetailsRefuseAnEmptyNameAndLongFieldsAndOpenTheUrl()
+    Public Sub DetailsRefuseAnEmptyNameAndLongFieldsAndOpenTheUrlInTheBrowserOfTheSettings()
         OnUi(Sub()
                  Dim f = Main(Alpha, Beta)
-                 f.Open_test = BrowserStandIn()
+                 Details(f, 1, Sub(f3) f3.ToolStripButton1.PerformClick())
+                 WithDialog(Sub() f.設定ToolStripMenuItem.PerformClick(), Sub(d)
+                                                                            CType(d, Form2).TextBox1.Text = BrowserStandIn()
+                                                                            CType(d, Form2).Button2.PerformClick()
+                                                                        End Sub)
                  Details(f, 0, Sub(f3)
-                                   f3.Open_test = f.Open_test
                                    f3.Button1.PerformClick()
                                    f3.サークル名TextBox.Text = ""
                                    Assert.Equal("サークル名を入力してください", Message(Sub() f3.アレンジサークルリストBindingNavigatorSaveItem.PerformClick()))
