@@ -21,6 +21,12 @@ Partial Public Class Form1
         End If
     End Sub
 
+    ' Mono's grid keeps a deleted last row's cell current while it is being edited, and the next
+    ' click then ends the program; the edit ends before the navigator removes the row.
+    Private Sub BindingNavigatorDeleteItem_Click(sender As System.Object, e As System.EventArgs) Handles BindingNavigatorDeleteItem.Click
+        Me.アレンジサークルリストDataGridView.EndEdit()
+    End Sub
+
     Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.アレンジサークルリストTableAdapter.Fill(Me.Toho_arrange_circle_databaseDataSet.アレンジサークルリスト)
 

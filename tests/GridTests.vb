@@ -48,7 +48,8 @@ Public Class GridTests
                  Dim f = Main(Alpha, Beta, Gamma)
                  Dim g = f.アレンジサークルリストDataGridView
                  g(5, 1).Value = "フュージョン"
-                 f.アレンジサークルリストBindingSource.Position = 2
+                 g.CurrentCell = g(7, 2)
+                 g.BeginEdit(True)
                  f.BindingNavigatorDeleteItem.PerformClick()
                  g.CurrentCell = g(9, 0)
                  g.BeginEdit(True)
