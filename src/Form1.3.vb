@@ -39,8 +39,9 @@ Partial Public Class Form1
 
 
         ' The check uses the column's Name, not its header text. This column is the link column
-        ' despite its name, so renaming it stops links from opening.
-        If senderGrid.Columns(e.ColumnIndex).Name = "DataGridViewTextBoxColumn5" Then
+        ' despite its name, so renaming it stops links from opening. A header click (row -1) and
+        ' an empty or null link open nothing.
+        If senderGrid.Columns(e.ColumnIndex).Name = "DataGridViewTextBoxColumn5" AndAlso e.RowIndex <> -1 AndAlso senderGrid(e.ColumnIndex, e.RowIndex).Value & "" <> "" Then
             ' In VB a Nothing string compares equal to "", so an unset browser path also falls
             ' through to the system default.
             If Open_test <> "" Then

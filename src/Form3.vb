@@ -111,11 +111,11 @@ Public Class Form3
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' When the Open_URL setting is non-empty, it names the program that opens the URL.
-        ' Otherwise the URL is started through the shell's default handler.
+        ' Otherwise a non-empty URL is started through the shell's default handler.
         If Open_test <> "" Then
 
             System.Diagnostics.Process.Start(Open_test, URLTextBox.Text)
-        Else
+        ElseIf URLTextBox.Text <> "" Then
             System.Diagnostics.Process.Start(URLTextBox.Text)
         End If
 

@@ -115,7 +115,11 @@ Public Class DialogTests
     Public Sub DetailsRefuseAnEmptyNameAndLongFieldsAndOpenTheUrlInTheBrowserOfTheSettings()
         OnUi(Sub()
                  Dim f = Main(Alpha, Beta)
-                 Details(f, 1, Sub(f3) f3.ToolStripButton1.PerformClick())
+                 Details(f, 1, Sub(f3)
+                                   f3.URLTextBox.Text = ""
+                                   f3.Button1.PerformClick()
+                                   f3.ToolStripButton1.PerformClick()
+                               End Sub)
                  WithDialog(Sub() f.設定ToolStripMenuItem.PerformClick(), Sub(d)
                                                                             CType(d, Form2).TextBox1.Text = BrowserStandIn()
                                                                             CType(d, Form2).Button2.PerformClick()
