@@ -115,15 +115,18 @@ Partial Public Class Form1
             End If
 
             ' Escape the raw text for a DataView row filter. A single quote is doubled so it
-            ' cannot end the literal, and "[" becomes "[[]" so Like takes it as a plain character.
+            ' cannot end the literal, and "[" becomes "[[]" so Like takes it as a plain character;
+            ' "*" and "%" become "[*]" and "[%]" likewise.
             ' Example: "a'b[c" becomes "a''b[[]c". Escaping runs before splitting, so every term
             ' is already escaped.
             circle_esc = circle.Text
             circle_esc = Replace(circle_esc, "'", "''")
             circle_esc = Replace(circle_esc, "[", "[[]")
+            circle_esc = Replace(Replace(circle_esc, "*", "[*]"), "%", "[%]")
             genre_esc = genre.Text
             genre_esc = Replace(genre_esc, "'", "''")
             genre_esc = Replace(genre_esc, "[", "[[]")
+            genre_esc = Replace(Replace(genre_esc, "*", "[*]"), "%", "[%]")
             ' Keep a copy of the escaped name before circle_esc is rebuilt into a clause. The
             ' reading clause below is built from this copy.
             circle_esc_test = circle_esc

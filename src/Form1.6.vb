@@ -93,13 +93,16 @@ Partial Public Class Form1
             End If
         End If
         ' Escaping for the filter expression: a single quote is doubled so it stays inside the
-        ' literal, and "[" is wrapped as "[[]" so LIKE treats it as a plain character.
+        ' literal, and "[", "*" and "%" are wrapped in brackets so LIKE treats them as plain
+        ' characters.
         circle_esc = circle.Text
         circle_esc = Replace(circle_esc, "'", "''")
         circle_esc = Replace(circle_esc, "[", "[[]")
+        circle_esc = Replace(Replace(circle_esc, "*", "[*]"), "%", "[%]")
         genre_esc = genre.Text
         genre_esc = Replace(genre_esc, "'", "''")
         genre_esc = Replace(genre_esc, "[", "[[]")
+        genre_esc = Replace(Replace(genre_esc, "*", "[*]"), "%", "[%]")
         ' Keeps the escaped circle text before circle_esc is rewritten into a name clause, so the
         ' reading clause is built from the same words.
         circle_esc_test = circle_esc

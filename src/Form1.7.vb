@@ -33,7 +33,9 @@ Partial Public Class Form1
 
     End Sub
     Private Sub コピーToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles コピーToolStripMenuItem.Click
-        Clipboard.SetDataObject(アレンジサークルリストDataGridView.GetClipboardContent)
+        ' With no cell selected (after a right click on a header) there is nothing to copy.
+        Dim content As DataObject = アレンジサークルリストDataGridView.GetClipboardContent
+        If content IsNot Nothing Then Clipboard.SetDataObject(content)
     End Sub
 
     Private Sub 赤ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 赤ToolStripMenuItem.Click
@@ -151,8 +153,9 @@ Partial Public Class Form1
             ' becomes O''Brien.
             memo_esc = Replace(memo_esc, "'", "''")
             ' In a DataView Like pattern a bracket starts an escape, so "[" is wrapped as "[[]" to
-            ' match a literal bracket.
+            ' match a literal bracket, and the wildcards "*" and "%" as "[*]" and "[%]".
             memo_esc = Replace(memo_esc, "[", "[[]")
+            memo_esc = Replace(Replace(memo_esc, "*", "[*]"), "%", "[%]")
             If memo.Text <> "" Then
                 Dim word As String = memo_esc
                 ' Concatenating onto Nothing with & yields the plain string, so the first clause
@@ -229,6 +232,7 @@ Partial Public Class Form1
         memo_esc = memo.Text
         memo_esc = Replace(memo_esc, "'", "''")
         memo_esc = Replace(memo_esc, "[", "[[]")
+        memo_esc = Replace(Replace(memo_esc, "*", "[*]"), "%", "[%]")
         If memo.Text <> "" Then
             Dim word As String = memo_esc
             memo_esc = Nothing
@@ -338,6 +342,7 @@ Partial Public Class Form1
                 i = all_search.Text
                 i = Replace(i, "'", "''")
                 i = Replace(i, "[", "[[]")
+                i = Replace(Replace(i, "*", "[*]"), "%", "[%]")
                 Dim word As String = i
                 circle_esc = Nothing
                 word = Replace(word, "　", " ")
@@ -516,6 +521,7 @@ Partial Public Class Form1
             i = all_search.Text
             i = Replace(i, "'", "''")
             i = Replace(i, "[", "[[]")
+            i = Replace(Replace(i, "*", "[*]"), "%", "[%]")
             Dim word As String = i
             circle_esc = Nothing
             word = Replace(word, "　", " ")

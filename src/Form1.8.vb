@@ -290,67 +290,67 @@ Partial Public Class Form1
             If ID_hide.Checked = True Then
 
             Else
-                WriteText = WriteText & アレンジサークルリストDataGridView(0, i).Value & ","
+                WriteText = WriteText & csv_esc(アレンジサークルリストDataGridView(0, i).Value) & ","
             End If
 
             If pin_hide.Checked = True Then
 
             Else
-                WriteText = WriteText & アレンジサークルリストDataGridView(1, i).Value & ","
+                WriteText = WriteText & csv_esc(アレンジサークルリストDataGridView(1, i).Value) & ","
             End If
 
             If circle_hide.Checked = True Then
 
             Else
-                WriteText = WriteText & アレンジサークルリストDataGridView(2, i).Value & ","
+                WriteText = WriteText & csv_esc(アレンジサークルリストDataGridView(2, i).Value) & ","
             End If
 
             If ruby_hide.Checked = True Then
 
             Else
-                WriteText = WriteText & アレンジサークルリストDataGridView(3, i).Value & ","
+                WriteText = WriteText & csv_esc(アレンジサークルリストDataGridView(3, i).Value) & ","
             End If
 
             If URL_hide.Checked = True Then
 
             Else
-                WriteText = WriteText & アレンジサークルリストDataGridView(4, i).Value & ","
+                WriteText = WriteText & csv_esc(アレンジサークルリストDataGridView(4, i).Value) & ","
             End If
 
             If genre_hide.Checked = True Then
 
             Else
-                WriteText = WriteText & アレンジサークルリストDataGridView(5, i).Value & ","
+                WriteText = WriteText & csv_esc(アレンジサークルリストDataGridView(5, i).Value) & ","
             End If
 
             If Vocal_hide.Checked = True Then
 
             Else
-                WriteText = WriteText & アレンジサークルリストDataGridView(6, i).Value & ","
+                WriteText = WriteText & csv_esc(アレンジサークルリストDataGridView(6, i).Value) & ","
             End If
 
             If CD_hide.Checked = True Then
 
             Else
-                WriteText = WriteText & アレンジサークルリストDataGridView(7, i).Value & ","
+                WriteText = WriteText & csv_esc(アレンジサークルリストDataGridView(7, i).Value) & ","
             End If
 
             If arrange_hide.Checked = True Then
 
             Else
-                WriteText = WriteText & アレンジサークルリストDataGridView(8, i).Value & ","
+                WriteText = WriteText & csv_esc(アレンジサークルリストDataGridView(8, i).Value) & ","
             End If
 
             If term_hide.Checked = True Then
 
             Else
-                WriteText = WriteText & アレンジサークルリストDataGridView(9, i).Value & ","
+                WriteText = WriteText & csv_esc(アレンジサークルリストDataGridView(9, i).Value) & ","
             End If
 
             If memo_hide.Checked = True Then
 
             Else
-                WriteText = WriteText & アレンジサークルリストDataGridView(10, i).Value & ","
+                WriteText = WriteText & csv_esc(アレンジサークルリストDataGridView(10, i).Value) & ","
             End If
 
 
@@ -365,6 +365,16 @@ Partial Public Class Form1
         sw.Close()
 
     End Sub
+
+    ' A field holding a comma, a double quote or a line break is put in double quotes, each
+    ' double quote doubled, so that it stays one field of one row.
+    Private Function csv_esc(ByVal value As Object) As String
+        Dim text As String = value & ""
+        If text.IndexOfAny({","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & Replace(text, """", """""") & """"
+        End If
+        Return text
+    End Function
 
     Private Sub 貼り付けToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 貼り付けToolStripMenuItem.Click
 

@@ -85,11 +85,12 @@ Public Class GridTests
                  Dim f = Main(Alpha, Gamma)
                  f.URL_hide.Checked = True
                  f.memo_hide.Checked = True
+                 f.アレンジサークルリストDataGridView(9, 1).Value = "a,""b""" & vbCrLf & "c"
                  WithDialog(Sub() f.ToolStripMenuItem1.PerformClick(), Sub(d) CType(d.AcceptButton, Button).PerformClick())
                  Assert.Equal(Path.Combine(Folder, "default.csv"), f.SaveFileDialog1.FileName)
                  Assert.Equal(" ID,pin,サークル名,ふりがな,ジャンル,Vocal,主な頒布CD,原曲アレンジの程度,一言," & vbCrLf &
                               "1,True,O'Brien [x],おぶらいえん,ロック,女,CD赤,維持,一言A," & vbCrLf &
-                              "2,,ガンマ,がんま,ロック メタル,男,,,," & vbCrLf,
+                              "2,,ガンマ,がんま,ロック メタル,男,,,""a,""""b""""" & vbCrLf & "c""," & vbCrLf,
                               File.ReadAllText(f.SaveFileDialog1.FileName, Encoding.GetEncoding(932)))
              End Sub)
     End Sub
@@ -102,6 +103,9 @@ Public Class GridTests
                  g.ClearSelection()
                  g(2, 0).Selected = True
                  g(3, 0).Selected = True
+                 f.コピーToolStripMenuItem.PerformClick()
+                 Assert.Equal("O'Brien [x]" & vbTab & "おぶらいえん", Clipboard.GetText())
+                 g.ClearSelection()
                  f.コピーToolStripMenuItem.PerformClick()
                  Assert.Equal("O'Brien [x]" & vbTab & "おぶらいえん", Clipboard.GetText())
                  g.ClearSelection()
@@ -142,9 +146,14 @@ Public Class GridTests
     <Fact>
     Public Sub ClickOnAUrlHandsItToTheBrowserOfTheSettings()
         OnUi(Sub()
-                 Dim f = Main(Alpha, Beta)
+                 Dim f = Main(Alpha, Beta, {Nothing, "Delta", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing})
                  f.Open_test = BrowserStandIn()
                  Dim g = f.アレンジサークルリストDataGridView
+                 g.CurrentCell = g(4, 0)
+                 ' A header click, as .NET raises it (Mono raises none for headers).
+                 f.アレンジサークルリストDataGridView_CellContentClick(g, New DataGridViewCellEventArgs(4, -1))
+                 g.CurrentCell = g(4, 2)
+                 Raise(g, "OnCellContentClick", New DataGridViewCellEventArgs(4, 2))
                  g.CurrentCell = g(4, 1)
                  Raise(g, "OnCellContentClick", New DataGridViewCellEventArgs(4, 1))
                  Assert.Equal("http://b.example/", Opened())

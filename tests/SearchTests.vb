@@ -35,6 +35,13 @@ Public Class SearchTests
                  f.genre.Text = "ロック メタル"
                  f.search.PerformClick()
                  Assert.Equal({"ガンマ"}, Names(f))
+                 f.genre.Text = "ロ*ク"
+                 f.search.PerformClick()
+                 Assert.Empty(Names(f))
+                 f.genre.Text = ""
+                 f.circle.Text = "Be%ta"
+                 PressEnter(f.circle)
+                 Assert.Empty(Names(f))
              End Sub)
     End Sub
 
@@ -50,6 +57,16 @@ Public Class SearchTests
                  f.Vocal.SelectedIndex = -1
                  f.original.SelectedIndex = 1
                  PressEnter(f.circle)
+                 Assert.Equal({"ガンマ"}, Names(f))
+                 f.circle.Text = "べーた"
+                 f.Vocal.SelectedIndex = 1
+                 f.original.SelectedIndex = -1
+                 PressEnter(f.circle)
+                 Assert.Equal({"Beta Star"}, Names(f))
+                 f.circle.Text = "がんま"
+                 f.Vocal.SelectedIndex = -1
+                 f.original.SelectedIndex = 1
+                 f.search.PerformClick()
                  Assert.Equal({"ガンマ"}, Names(f))
                  f.circle.Text = ""
                  f.Vocal.SelectedIndex = 1
@@ -134,6 +151,12 @@ Public Class SearchTests
                  PressEnter(f.all_search)
                  Assert.Equal({"Beta Star"}, Names(f))
                  Assert.Equal("空", MySettings.Default.all_search__search_log)
+                 f.all_search.Text = "ガ*マ"
+                 PressEnter(f.all_search)
+                 Assert.Empty(Names(f))
+                 f.all_search.Text = "ガ%マ"
+                 f.all_search_button.PerformClick()
+                 Assert.Empty(Names(f))
              End Sub)
     End Sub
 
@@ -148,6 +171,12 @@ Public Class SearchTests
                  f.memo_search.PerformClick()
                  Assert.Equal({"O'Brien [x]"}, Names(f))
                  Assert.Equal("青 赤" & vbCrLf & "赤" & vbCrLf, File.ReadAllText("search_log/memo.dat", ShiftJis))
+                 f.memo.Text = "赤*青"
+                 PressEnter(f.memo)
+                 Assert.Empty(Names(f))
+                 f.memo.Text = "赤%青"
+                 f.memo_search.PerformClick()
+                 Assert.Empty(Names(f))
              End Sub)
     End Sub
 End Class
