@@ -47,7 +47,7 @@ Partial Public Class Form1
 
     ''★列の固定
 
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles freeze_check.SelectedIndexChanged
+    Private Sub freeze_check_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles freeze_check.SelectedIndexChanged
         ' col_num is set to 0 on every call, so each branch unfreezes column 0 before freezing the
         ' chosen column. The later col_num assignments are not read again within this call.
         Dim col_num As Integer = 0
@@ -113,7 +113,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Public Sub アレンジサークルリストDataGridView_CellContentClick_test(sender As Object, e As DataGridViewCellEventArgs) _
+    Public Sub アレンジサークルリストDataGridView_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) _
          Handles アレンジサークルリストDataGridView.CellDoubleClick
         ' RowIndex is -1 for the column header row, so double-clicking a header does not open the
         ' detail dialog.
@@ -143,7 +143,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ToolStripButton3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sort.Click
+    Private Sub sort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sort.Click
         'Form5の値をセットしてからフォームを開く
         Form5.ComboBox1.Text = term1
         Form5.ComboBox2.Text = term2
@@ -156,7 +156,7 @@ Partial Public Class Form1
         Form5.ShowDialog()
     End Sub
 
-    Private Sub ToolStripButton9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton2.Click
+    Private Sub new_record_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles new_record.Click
         アレンジサークルリストBindingSource.AddNew()
         ' Mono's BindingSource.AddNew leaves Position where it was; the new row must be current so
         ' that EndEdit commits it.
@@ -171,7 +171,7 @@ Partial Public Class Form1
     End Sub
 
     ''★CSV書き出し
-    Private Sub ToolStripMenuItem1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
+    Private Sub csv出力ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles csv出力ToolStripMenuItem.Click
 
 
         Dim file_path As String

@@ -20,7 +20,7 @@ Partial Public Class Form1
         Me.BindingNavigatorMoveNextItem = New System.Windows.Forms.ToolStripButton()
         Me.BindingNavigatorMoveLastItem = New System.Windows.Forms.ToolStripButton()
         Me.BindingNavigatorSeparator2 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolStripButton2 = New System.Windows.Forms.ToolStripButton()
+        Me.new_record = New System.Windows.Forms.ToolStripButton()
         Me.アレンジサークルリストBindingNavigatorSaveItem = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.sort = New System.Windows.Forms.ToolStripButton()
@@ -81,7 +81,7 @@ Partial Public Class Form1
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.メニューToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.設定ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.csv出力ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.終了ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ColorDialog1 = New System.Windows.Forms.ColorDialog()
         Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog()
@@ -138,7 +138,7 @@ Partial Public Class Form1
         Me.アレンジサークルリストBindingNavigator.CountItem = Me.BindingNavigatorCountItem
         Me.アレンジサークルリストBindingNavigator.DeleteItem = Me.BindingNavigatorDeleteItem
         Me.アレンジサークルリストBindingNavigator.Dock = System.Windows.Forms.DockStyle.None
-        Me.アレンジサークルリストBindingNavigator.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BindingNavigatorMoveFirstItem, Me.BindingNavigatorMovePreviousItem, Me.BindingNavigatorSeparator, Me.BindingNavigatorPositionItem, Me.BindingNavigatorCountItem, Me.BindingNavigatorSeparator1, Me.BindingNavigatorMoveNextItem, Me.BindingNavigatorMoveLastItem, Me.BindingNavigatorSeparator2, Me.ToolStripButton2, Me.BindingNavigatorDeleteItem, Me.アレンジサークルリストBindingNavigatorSaveItem, Me.ToolStripSeparator1, Me.sort})
+        Me.アレンジサークルリストBindingNavigator.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BindingNavigatorMoveFirstItem, Me.BindingNavigatorMovePreviousItem, Me.BindingNavigatorSeparator, Me.BindingNavigatorPositionItem, Me.BindingNavigatorCountItem, Me.BindingNavigatorSeparator1, Me.BindingNavigatorMoveNextItem, Me.BindingNavigatorMoveLastItem, Me.BindingNavigatorSeparator2, Me.new_record, Me.BindingNavigatorDeleteItem, Me.アレンジサークルリストBindingNavigatorSaveItem, Me.ToolStripSeparator1, Me.sort})
         Me.アレンジサークルリストBindingNavigator.Location = New System.Drawing.Point(213, 1)
         Me.アレンジサークルリストBindingNavigator.MoveFirstItem = Me.BindingNavigatorMoveFirstItem
         Me.アレンジサークルリストBindingNavigator.MoveLastItem = Me.BindingNavigatorMoveLastItem
@@ -226,14 +226,14 @@ Partial Public Class Form1
         Me.BindingNavigatorSeparator2.Name = "BindingNavigatorSeparator2"
         Me.BindingNavigatorSeparator2.Size = New System.Drawing.Size(6, 25)
         '
-        'ToolStripButton2
+        'new_record
         '
-        Me.ToolStripButton2.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ToolStripButton2.Image = CType(resources.GetObject("ToolStripButton2.Image"), System.Drawing.Image)
-        Me.ToolStripButton2.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.ToolStripButton2.Name = "ToolStripButton2"
-        Me.ToolStripButton2.Size = New System.Drawing.Size(23, 22)
-        Me.ToolStripButton2.Text = "新規作成"
+        Me.new_record.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.new_record.Image = CType(resources.GetObject("new_record.Image"), System.Drawing.Image)
+        Me.new_record.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.new_record.Name = "new_record"
+        Me.new_record.Size = New System.Drawing.Size(23, 22)
+        Me.new_record.Text = "新規作成"
         '
         'アレンジサークルリストBindingNavigatorSaveItem
         '
@@ -787,7 +787,7 @@ Partial Public Class Form1
         '
         'メニューToolStripMenuItem
         '
-        Me.メニューToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.設定ToolStripMenuItem, Me.ToolStripMenuItem1, Me.終了ToolStripMenuItem})
+        Me.メニューToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.設定ToolStripMenuItem, Me.csv出力ToolStripMenuItem, Me.終了ToolStripMenuItem})
         Me.メニューToolStripMenuItem.Name = "メニューToolStripMenuItem"
         Me.メニューToolStripMenuItem.Size = New System.Drawing.Size(52, 20)
         Me.メニューToolStripMenuItem.Text = "メニュー"
@@ -798,11 +798,11 @@ Partial Public Class Form1
         Me.設定ToolStripMenuItem.Size = New System.Drawing.Size(112, 22)
         Me.設定ToolStripMenuItem.Text = "設定"
         '
-        'ToolStripMenuItem1
+        'csv出力ToolStripMenuItem
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(112, 22)
-        Me.ToolStripMenuItem1.Text = "csv出力"
+        Me.csv出力ToolStripMenuItem.Name = "csv出力ToolStripMenuItem"
+        Me.csv出力ToolStripMenuItem.Size = New System.Drawing.Size(112, 22)
+        Me.csv出力ToolStripMenuItem.Text = "csv出力"
         '
         '終了ToolStripMenuItem
         '

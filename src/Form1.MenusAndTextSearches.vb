@@ -8,13 +8,13 @@ Partial Public Class Form1
     ''' Only the circle, genre and Vocal inputs are reset. The all_search and memo boxes keep their
     ''' text while the filter is removed.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles all_clear.Click
+    Private Sub all_clear_Click(sender As Object, e As EventArgs) Handles all_clear.Click
         アレンジサークルリストBindingSource.RemoveFilter()
         circle.Text = ""
         genre.Text = ""
         Vocal.SelectedIndex = -1
     End Sub
-    Private Sub dgvTest_CellMouseDown(
+    Private Sub アレンジサークルリストDataGridView_CellMouseDown(
     ByVal sender As Object,
     ByVal e As DataGridViewCellMouseEventArgs) _
     Handles アレンジサークルリストDataGridView.CellMouseDown
@@ -45,7 +45,7 @@ Partial Public Class Form1
         Next
     End Sub
 
-    Private Sub 青ToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles 青ToolStripMenuItem.Click
+    Private Sub 青ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 青ToolStripMenuItem.Click
         Dim tgtCell As DataGridViewCell
         For Each tgtCell In アレンジサークルリストDataGridView.SelectedCells
             アレンジサークルリストDataGridView(tgtCell.ColumnIndex, tgtCell.RowIndex).Style.BackColor = Color.DodgerBlue
@@ -80,7 +80,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles 設定ToolStripMenuItem.Click
+    Private Sub 設定ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 設定ToolStripMenuItem.Click
         ' CenterParent centres the dialog over this form when it is shown modally.
         Form2.StartPosition = FormStartPosition.CenterParent
         Form2.TextBox1.Text = Open_test
@@ -89,11 +89,11 @@ Partial Public Class Form1
         Form2.ShowDialog()
     End Sub
 
-    Private Sub 終了ToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles 終了ToolStripMenuItem.Click
+    Private Sub 終了ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 終了ToolStripMenuItem.Click
         Application.Exit()
     End Sub
 
-    Private Sub memo_TextChanged(sender As Object, e As KeyEventArgs) Handles memo.KeyDown
+    Private Sub memo_KeyDown(sender As Object, e As KeyEventArgs) Handles memo.KeyDown
         If e.KeyCode = Keys.Enter Then 'エンターキーを押した時
             Dim directoryInfo As DirectoryInfo
             ' The path is relative to the current working directory, not the executable's folder.
@@ -293,7 +293,7 @@ Partial Public Class Form1
     ''' Handles KeyDown, and only Enter acts. Each word is tested against サークル名, ジャンル, memo, ふりがな,
     ''' 主な頒布CD and 一言. A row matches if any of these fields contains any word.
     ''' </summary>
-    Private Sub all_search_SelectedIndexChanged(sender As Object, e As KeyEventArgs) Handles all_search.KeyDown
+    Private Sub all_search_KeyDown(sender As Object, e As KeyEventArgs) Handles all_search.KeyDown
         If e.KeyCode = Keys.Enter Then 'エンターキーを押した時
             Dim directoryInfo As DirectoryInfo
             If Directory.Exists(".\search_log") Then

@@ -6,7 +6,7 @@ Partial Public Class Form1
     ''' filter from the circle, genre, vocal and arrangement inputs and applies it to the bound
     ''' list.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles search.Click
+    Private Sub search_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles search.Click
         circle_esc = ""
         genre_esc = ""
         circle_esc_test = ""

@@ -41,7 +41,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' tl1 is left True, so the next Enter does not reload the emptied file.
     ''' </summary>
-    Private Sub ToolStripButton4_Click(sender As System.Object, e As System.EventArgs) Handles circle_clear.Click
+    Private Sub circle_clear_Click(sender As System.Object, e As System.EventArgs) Handles circle_clear.Click
         System.IO.File.WriteAllText(".\search_log/circle.dat", "", System.Text.Encoding.GetEncoding("Shift-JIS"))
         circle.Items.Clear()
         cc1 = ""
@@ -76,7 +76,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ToolStripButton3_Click(sender As System.Object, e As System.EventArgs) Handles genre_clear.Click
+    Private Sub genre_clear_Click(sender As System.Object, e As System.EventArgs) Handles genre_clear.Click
         System.IO.File.WriteAllText(".\search_log/genre.dat", "", System.Text.Encoding.GetEncoding("Shift-JIS"))
         genre.Items.Clear()
         cc2 = ""

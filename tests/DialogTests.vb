@@ -42,7 +42,7 @@ Public Class DialogTests
     End Sub
 
     Private Shared Sub NewRecord(f As Form1, fill As Action(Of Form6))
-        WithDialog(Sub() f.ToolStripButton2.PerformClick(), Sub(d) fill(CType(d, Form6)))
+        WithDialog(Sub() f.new_record.PerformClick(), Sub(d) fill(CType(d, Form6)))
     End Sub
 
     <Fact>

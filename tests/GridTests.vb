@@ -86,7 +86,7 @@ Public Class GridTests
                  f.URL_hide.Checked = True
                  f.memo_hide.Checked = True
                  f.アレンジサークルリストDataGridView(9, 1).Value = "a,""b""" & vbCrLf & "c"
-                 WithDialog(Sub() f.ToolStripMenuItem1.PerformClick(), Sub(d) CType(d.AcceptButton, Button).PerformClick())
+                 WithDialog(Sub() f.csv出力ToolStripMenuItem.PerformClick(), Sub(d) CType(d.AcceptButton, Button).PerformClick())
                  Assert.Equal(Path.Combine(Folder, "default.csv"), f.SaveFileDialog1.FileName)
                  Assert.Equal(" ID,pin,サークル名,ふりがな,ジャンル,Vocal,主な頒布CD,原曲アレンジの程度,一言," & vbCrLf &
                               "1,True,O'Brien [x],おぶらいえん,ロック,女,CD赤,維持,一言A," & vbCrLf &
