@@ -44,10 +44,10 @@ Partial Public Class Form1
         If senderGrid.Columns(e.ColumnIndex).Name = "DataGridViewTextBoxColumn5" AndAlso e.RowIndex <> -1 AndAlso senderGrid(e.ColumnIndex, e.RowIndex).Value & "" <> "" Then
             ' In VB a Nothing string compares equal to "", so an unset browser path also falls
             ' through to the system default.
-            If Open_test <> "" Then
+            If Open_browser <> "" Then
                 ' The chosen browser runs with the cell value as its argument. This relies on the
                 ' click having made the clicked cell current.
-                Process.Start(Open_test, アレンジサークルリストDataGridView.CurrentCell.Value)
+                Process.Start(Open_browser, アレンジサークルリストDataGridView.CurrentCell.Value)
             Else
                 ' With no program given, the shell opens the value with its default handler.
                 Process.Start(アレンジサークルリストDataGridView.CurrentCell.Value)

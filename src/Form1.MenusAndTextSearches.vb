@@ -83,7 +83,7 @@ Partial Public Class Form1
     Private Sub 設定ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles 設定ToolStripMenuItem.Click
         ' CenterParent centres the dialog over this form when it is shown modally.
         Form2.StartPosition = FormStartPosition.CenterParent
-        Form2.TextBox1.Text = Open_test
+        Form2.TextBox1.Text = Open_browser
         ' list_max is converted to its decimal text for the combo box.
         Form2.ComboBox1.Text = list_max
         Form2.ShowDialog()
@@ -110,11 +110,11 @@ Partial Public Class Form1
 
             Dim c As Integer
             Dim d As Integer
-            ' Empty text is never logged. cc4 holds the last logged term, so pressing Enter twice
+            ' Empty text is never logged. last_memo holds the last logged term, so pressing Enter twice
             ' on the same text writes nothing. An older duplicate further down the list is still
             ' inserted again.
-            If memo.Text <> "" And memo.Text <> cc4 Then
-                cc4 = memo.Text
+            If memo.Text <> "" And memo.Text <> last_memo Then
+                last_memo = memo.Text
                 My.Settings.memo__search_log = memo.Text
                 My.Settings.Save()
                 ' Requires list_max >= 1, or RemoveAt gets a negative index. With list_max = 5 and
@@ -203,8 +203,8 @@ Partial Public Class Form1
         End If
         Dim c As Integer
         Dim d As Integer
-        If memo.Text <> "" And memo.Text <> cc4 Then
-            cc4 = memo.Text
+        If memo.Text <> "" And memo.Text <> last_memo Then
+            last_memo = memo.Text
             My.Settings.memo__search_log = memo.Text
             My.Settings.Save()
             If memo.Items.Count >= list_max Then '制限のリスト幅まで、あらかじめ項目を追加
@@ -269,14 +269,14 @@ Partial Public Class Form1
         End If
         If File.Exists(".\search_log/memo.dat") Then
         Else
-            ' With the log file gone, cc4 is reset so the next term is not skipped as a repeat of
+            ' With the log file gone, last_memo is reset so the next term is not skipped as a repeat of
             ' the last one.
-            cc4 = ""
+            last_memo = ""
             File.WriteAllText(".\search_log/memo.dat", "", System.Text.Encoding.GetEncoding("Shift-JIS"))
         End If
-        ' tl4 makes the log load into the drop-down only on the first focus. Later terms reach the
+        ' memo_log_loaded makes the log load into the drop-down only on the first focus. Later terms reach the
         ' list through the inserts in the search handlers.
-        If tl4 = False Then
+        If memo_log_loaded = False Then
             ' Code page 932 is the same Shift-JIS encoding the writers use, so logged terms read
             ' back unchanged.
             Dim new_file2 As New System.IO.StreamReader(".\search_log/memo.dat", System.Text.Encoding.GetEncoding(932))
@@ -284,7 +284,7 @@ Partial Public Class Form1
                 Me.memo.Items.Add(new_file2.ReadLine())
             Loop
             new_file2.Close()
-            tl4 = True
+            memo_log_loaded = True
         End If
     End Sub
 
@@ -308,8 +308,8 @@ Partial Public Class Form1
 
             Dim c As Integer
             Dim d As Integer
-            If all_search.Text <> "" And all_search.Text <> cc3 Then
-                cc3 = all_search.Text
+            If all_search.Text <> "" And all_search.Text <> last_all_search Then
+                last_all_search = all_search.Text
                 My.Settings.all_search__search_log = all_search.Text
                 My.Settings.Save()
                 If all_search.Items.Count >= list_max Then '制限のリスト幅まで、あらかじめ項目を追加
@@ -336,7 +336,7 @@ Partial Public Class Form1
             If all_search.Text <> "" Then
                 circle_esc = ""
                 genre_esc = ""
-                circle_esc_test = ""
+                ruby_esc = ""
                 memo_esc = ""
                 Dim i As String
                 i = all_search.Text
@@ -384,10 +384,10 @@ Partial Public Class Form1
                 Dim word11() As String = word10.Split(" ")
                 Dim word11_len As Integer = word11.Length
                 i5 = word11(0)
-                circle_esc_test = circle_esc_test & " or ふりがな Like'*" & i5 & "*'"
+                ruby_esc = ruby_esc & " or ふりがな Like'*" & i5 & "*'"
                 For j3 = 1 To word11_len - 1
                     S3 = word11(j3)
-                    circle_esc_test = circle_esc_test & " or ふりがな Like'*" & S3 & "*'"
+                    ruby_esc = ruby_esc & " or ふりがな Like'*" & S3 & "*'"
 
                 Next j3
                 Dim word12 As String = word4
@@ -425,7 +425,7 @@ Partial Public Class Form1
                     S8 = word7(k4)
                     term_esc = term_esc & " or 一言 Like'*" & S8 & "*'"
                 Next k4
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & memo_esc & circle_esc_test & cd_esc & term_esc
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & memo_esc & ruby_esc & cd_esc & term_esc
             Else
                 アレンジサークルリストBindingSource.RemoveFilter()
             End If
@@ -440,18 +440,18 @@ Partial Public Class Form1
         End If
         If File.Exists(".\search_log/all.dat") Then
         Else
-            ' With the log file gone, cc3 is reset so the next term is not skipped as a repeat of
+            ' With the log file gone, last_all_search is reset so the next term is not skipped as a repeat of
             ' the last one.
-            cc3 = ""
+            last_all_search = ""
             File.WriteAllText(".\search_log/all.dat", "", System.Text.Encoding.GetEncoding("Shift-JIS"))
         End If
-        If tl3 = False Then
+        If all_search_log_loaded = False Then
             Dim new_file2 As New System.IO.StreamReader(".\search_log/all.dat", System.Text.Encoding.GetEncoding(932))
             Do While new_file2.Peek() > -1
                 Me.all_search.Items.Add(new_file2.ReadLine())
             Loop
             new_file2.Close()
-            tl3 = True
+            all_search_log_loaded = True
         End If
 
     End Sub
@@ -463,7 +463,7 @@ Partial Public Class Form1
     Private Sub all_search_log_clear_Click(sender As Object, e As EventArgs) Handles all_search_log_clear.Click
         File.WriteAllText(".\search_log/all.dat", "", System.Text.Encoding.GetEncoding("Shift-JIS"))
         all_search.Items.Clear()
-        cc3 = ""
+        last_all_search = ""
         My.Settings.all_search__search_log = ""
         My.Settings.Save()
     End Sub
@@ -486,8 +486,8 @@ Partial Public Class Form1
 
         Dim c As Integer
         Dim d As Integer
-        If all_search.Text <> "" And all_search.Text <> cc3 Then
-            cc3 = all_search.Text
+        If all_search.Text <> "" And all_search.Text <> last_all_search Then
+            last_all_search = all_search.Text
             My.Settings.all_search__search_log = all_search.Text
             My.Settings.Save()
             If all_search.Items.Count >= list_max Then '制限のリスト幅まで、あらかじめ項目を追加
@@ -514,7 +514,7 @@ Partial Public Class Form1
         If all_search.Text <> "" Then
             circle_esc = ""
             genre_esc = ""
-            circle_esc_test = ""
+            ruby_esc = ""
             memo_esc = ""
 
             Dim i As String
@@ -557,10 +557,10 @@ Partial Public Class Form1
             Dim word11() As String = word10.Split(" ")
             Dim word11_len As Integer = word11.Length
             i5 = word11(0)
-            circle_esc_test = circle_esc_test & " or ふりがな Like'*" & i5 & "*'"
+            ruby_esc = ruby_esc & " or ふりがな Like'*" & i5 & "*'"
             For j3 = 1 To word11_len - 1
                 S3 = word11(j3)
-                circle_esc_test = circle_esc_test & " or ふりがな Like'*" & S3 & "*'"
+                ruby_esc = ruby_esc & " or ふりがな Like'*" & S3 & "*'"
 
             Next j3
             Dim word12 As String = word4
@@ -575,7 +575,7 @@ Partial Public Class Form1
                 memo_esc = memo_esc & " or memo Like'*" & S4 & "*'"
             Next j4
 
-            アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & memo_esc & circle_esc_test
+            アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & memo_esc & ruby_esc
 
         Else
             アレンジサークルリストBindingSource.RemoveFilter()
@@ -594,7 +594,7 @@ Partial Public Class Form1
     Private Sub memo_search_clear_Click(sender As Object, e As EventArgs) Handles memo_search_clear.Click
         File.WriteAllText(".\search_log/memo.dat", "", System.Text.Encoding.GetEncoding("Shift-JIS"))
         memo.Items.Clear()
-        cc4 = ""
+        last_memo = ""
         My.Settings.memo__search_log = ""
         My.Settings.Save()
     End Sub

@@ -9,7 +9,7 @@ Partial Public Class Form1
     Private Sub search_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles search.Click
         circle_esc = ""
         genre_esc = ""
-        circle_esc_test = ""
+        ruby_esc = ""
         ' The history folder path is relative, so it resolves against the current working
         ' directory, not the executable's folder.
         If System.IO.Directory.Exists(".\search_log") Then
@@ -34,8 +34,8 @@ Partial Public Class Form1
         ' A term is recorded only if it is non-empty and differs from the previous recorded term.
         ' Repeating the same search adds no entry, but an older identical entry can still
         ' reappear.
-        If circle.Text <> "" AndAlso circle.Text <> cc1 Then
-            cc1 = circle.Text
+        If circle.Text <> "" AndAlso circle.Text <> last_circle Then
+            last_circle = circle.Text
             My.Settings.circle__search_log = circle.Text
             My.Settings.Save()
             ' When the list is full, the item at list_max - 1 is dropped before the new term goes
@@ -66,9 +66,9 @@ Partial Public Class Form1
                 sw.Close()
             End If
         End If
-        ' Same history rules as the circle box, tracked by cc2 and stored in genre.dat.
-        If genre.Text <> "" AndAlso genre.Text <> cc2 Then
-            cc2 = genre.Text
+        ' Same history rules as the circle box, tracked by last_genre and stored in genre.dat.
+        If genre.Text <> "" AndAlso genre.Text <> last_genre Then
+            last_genre = genre.Text
             My.Settings.genre__search_log = genre.Text
             My.Settings.Save()
             If genre.Items.Count >= list_max Then
@@ -105,7 +105,7 @@ Partial Public Class Form1
         genre_esc = Replace(Replace(genre_esc, "*", "[*]"), "%", "[%]")
         ' Keeps the escaped circle text before circle_esc is rewritten into a name clause, so the
         ' reading clause is built from the same words.
-        circle_esc_test = circle_esc
+        ruby_esc = circle_esc
 
         ' A full-width space is turned into an ASCII space, then each word becomes one
         ' Like'*word*' test joined by "and". For example, "ab cd" gives "サークル名 Like'*ab*' and
@@ -159,40 +159,40 @@ Partial Public Class Form1
         ' A circle matches on either its name or its reading.
         If circle.Text <> "" Then
             Dim temp As String
-            temp = circle_esc_test
-            circle_esc_test = Nothing
+            temp = ruby_esc
+            ruby_esc = Nothing
             temp = Replace(temp, "　", " ")
             Dim ans() As String = temp.Split(New [Char]() {" "c})
             Dim i As Integer = ans.Length
             Dim a As String
             a = ans(0)
             Dim b As String = " or ふりがな Like'*" & a & "*'"
-            circle_esc_test = circle_esc_test + b
+            ruby_esc = ruby_esc + b
             For j = 1 To i - 1
                 Dim aa As String
                 aa = ans(j)
                 Dim bb As String = " and ふりがな Like'*" & aa & "*'"
-                circle_esc_test = circle_esc_test + bb
+                ruby_esc = ruby_esc + bb
             Next
         End If
     
         ' The filter relies on "and" binding tighter than "or". For example, "A and B or C and D"
-        ' reads as (A and B) or (C and D). So circle_esc & circle_esc_test means (every word in
+        ' reads as (A and B) or (C and D). So circle_esc & ruby_esc means (every word in
         ' the name) or (every word in the reading). Any further condition has to be repeated after
-        ' circle_esc_test to apply to both halves. SelectedIndex -1 (nothing chosen) and 0 both
+        ' ruby_esc to apply to both halves. SelectedIndex -1 (nothing chosen) and 0 both
         ' count as "no restriction". Index 1 matches rows where the column is null, and any higher
         ' index matches the chosen text.
         If genre.Text = "" And Vocal.SelectedIndex = -1 And original.SelectedIndex = -1 Then
-            アレンジサークルリストBindingSource.Filter = circle_esc & circle_esc_test
+            アレンジサークルリストBindingSource.Filter = circle_esc & ruby_esc
 
         ElseIf genre.Text = "" And Vocal.SelectedIndex = -1 And original.SelectedIndex = 0 Then
-            アレンジサークルリストBindingSource.Filter = circle_esc & circle_esc_test
+            アレンジサークルリストBindingSource.Filter = circle_esc & ruby_esc
 
         ElseIf genre.Text = "" And Vocal.SelectedIndex = 0 And original.SelectedIndex = -1 Then
-            アレンジサークルリストBindingSource.Filter = circle_esc & circle_esc_test
+            アレンジサークルリストBindingSource.Filter = circle_esc & ruby_esc
 
         ElseIf genre.Text = "" And Vocal.SelectedIndex = 0 And original.SelectedIndex = 0 Then
-            アレンジサークルリストBindingSource.Filter = circle_esc & circle_esc_test
+            アレンジサークルリストBindingSource.Filter = circle_esc & ruby_esc
 
         ElseIf circle.Text = "" And Vocal.SelectedIndex = -1 And original.SelectedIndex = -1 Then
             アレンジサークルリストBindingSource.Filter = genre_esc
@@ -225,34 +225,34 @@ Partial Public Class Form1
             アレンジサークルリストBindingSource.Filter = "原曲アレンジの程度 LIKE'*" & original.Text & "*'"
 
         ElseIf Vocal.SelectedIndex = -1 And original.SelectedIndex = -1 Then
-            アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & circle_esc_test & genre_esc
+            アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & ruby_esc & genre_esc
         ElseIf Vocal.SelectedIndex = -1 And original.SelectedIndex = 0 Then
-            アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & circle_esc_test & genre_esc
+            アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & ruby_esc & genre_esc
         ElseIf Vocal.SelectedIndex = 0 And original.SelectedIndex = -1 Then
-            アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & circle_esc_test & genre_esc
+            アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & ruby_esc & genre_esc
         ElseIf Vocal.SelectedIndex = 0 And original.SelectedIndex = 0 Then
-            アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & circle_esc_test & genre_esc
+            アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & ruby_esc & genre_esc
 
         Else
             ' This branch is reached only when Vocal or original has index 1 or above. If both
             ' text boxes are empty, both lists are at 1 or above. Branches are tested in order, so
             ' the genre-empty and circle-empty groups must stay ahead of the combined ones.
             If genre.Text = "" And original.SelectedIndex = -1 And Vocal.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL" & circle_esc_test & " and Vocal IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL" & ruby_esc & " and Vocal IS NULL"
             ElseIf genre.Text = "" And original.SelectedIndex = 0 And Vocal.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL" & circle_esc_test & " and Vocal IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL" & ruby_esc & " and Vocal IS NULL"
             ElseIf genre.Text = "" And original.SelectedIndex = -1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "'" & circle_esc_test & " and Vocal Like'" & Vocal.Text & "'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "'" & ruby_esc & " and Vocal Like'" & Vocal.Text & "'"
             ElseIf genre.Text = "" And original.SelectedIndex = 0 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "'" & circle_esc_test & " and Vocal Like'" & Vocal.Text & "'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "'" & ruby_esc & " and Vocal Like'" & Vocal.Text & "'"
             ElseIf genre.Text = "" And Vocal.SelectedIndex = -1 And original.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 IS NULL" & circle_esc_test & " and 原曲アレンジの程度 IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 IS NULL" & ruby_esc & " and 原曲アレンジの程度 IS NULL"
             ElseIf genre.Text = "" And Vocal.SelectedIndex = 0 And original.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 IS NULL" & circle_esc_test & " and 原曲アレンジの程度 IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 IS NULL" & ruby_esc & " and 原曲アレンジの程度 IS NULL"
             ElseIf genre.Text = "" And Vocal.SelectedIndex = -1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'" & circle_esc_test & " and 原曲アレンジの程度 Like'*" & original.Text & "*'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'" & ruby_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'"
             ElseIf genre.Text = "" And Vocal.SelectedIndex = 0 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'" & circle_esc_test & " and 原曲アレンジの程度 Like'*" & original.Text & "*'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'" & ruby_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'"
 
             ElseIf circle.Text = "" And original.SelectedIndex = -1 And Vocal.SelectedIndex = 1 Then
                 アレンジサークルリストBindingSource.Filter = genre_esc & "and Vocal IS NULL"
@@ -282,34 +282,34 @@ Partial Public Class Form1
                 アレンジサークルリストBindingSource.Filter = "Vocal LIKE'" & Vocal.Text & "' and 原曲アレンジの程度 Like'*" & original.Text & "*'"
 
             ElseIf original.SelectedIndex = -1 And Vocal.SelectedIndex = 1 And Vocal.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and Vocal IS NULL" & circle_esc_test & genre_esc & "and Vocal IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and Vocal IS NULL" & ruby_esc & genre_esc & "and Vocal IS NULL"
             ElseIf original.SelectedIndex = 0 And Vocal.SelectedIndex = 1 And Vocal.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and Vocal IS NULL" & circle_esc_test & genre_esc & "and Vocal IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and Vocal IS NULL" & ruby_esc & genre_esc & "and Vocal IS NULL"
 
             ElseIf original.SelectedIndex = -1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "'" & circle_esc_test & genre_esc & " and Vocal Like'" & Vocal.Text & "'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "'" & ruby_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "'"
             ElseIf original.SelectedIndex = 0 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "'" & circle_esc_test & genre_esc & " and Vocal Like'" & Vocal.Text & "'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "'" & ruby_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "'"
 
             ElseIf Vocal.SelectedIndex = -1 And original.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and 原曲アレンジの程度 IS NULL" & circle_esc_test & genre_esc & "and 原曲アレンジの程度 IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and 原曲アレンジの程度 IS NULL" & ruby_esc & genre_esc & "and 原曲アレンジの程度 IS NULL"
             ElseIf Vocal.SelectedIndex = 0 And original.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and 原曲アレンジの程度 IS NULL" & circle_esc_test & genre_esc & "and 原曲アレンジの程度 IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and 原曲アレンジの程度 IS NULL" & ruby_esc & genre_esc & "and 原曲アレンジの程度 IS NULL"
 
             ElseIf Vocal.SelectedIndex = -1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'" & circle_esc_test & genre_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'" & ruby_esc & genre_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'"
             ElseIf Vocal.SelectedIndex = 0 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'" & circle_esc_test & genre_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'" & ruby_esc & genre_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'"
 
             ElseIf genre.Text = "" And Vocal.SelectedIndex = 1 And original.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL and 原曲アレンジの程度 IS NULL" & circle_esc_test & "and Vocal IS NULL and 原曲アレンジの程度 IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL and 原曲アレンジの程度 IS NULL" & ruby_esc & "and Vocal IS NULL and 原曲アレンジの程度 IS NULL"
 
             ElseIf genre.Text = "" And Vocal.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL and 原曲アレンジの程度 Like'*" & original.Text & "*'" & circle_esc_test & "and Vocal IS NULL and 原曲アレンジの程度 Like'*" & original.Text & "*'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL and 原曲アレンジの程度 Like'*" & original.Text & "*'" & ruby_esc & "and Vocal IS NULL and 原曲アレンジの程度 Like'*" & original.Text & "*'"
             ElseIf genre.Text = "" And original.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "'and 原曲アレンジの程度 IS NULL" & circle_esc_test & " and Vocal Like'" & Vocal.Text & "'and 原曲アレンジの程度 IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "'and 原曲アレンジの程度 IS NULL" & ruby_esc & " and Vocal Like'" & Vocal.Text & "'and 原曲アレンジの程度 IS NULL"
             ElseIf genre.Text = "" Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "' and 原曲アレンジの程度 Like'*" & original.Text & "*'" & circle_esc_test & " and Vocal Like'" & Vocal.Text & "' and 原曲アレンジの程度 Like'*" & original.Text & "*'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "' and 原曲アレンジの程度 Like'*" & original.Text & "*'" & ruby_esc & " and Vocal Like'" & Vocal.Text & "' and 原曲アレンジの程度 Like'*" & original.Text & "*'"
 
             ElseIf circle.Text = "" And Vocal.SelectedIndex = 1 And original.SelectedIndex = 1 Then
                 アレンジサークルリストBindingSource.Filter = genre_esc & "and Vocal IS NULL and 原曲アレンジの程度 IS NULL"
@@ -333,13 +333,13 @@ Partial Public Class Form1
                 ' This group is reached only when both text boxes are filled and both lists have
                 ' index 1 or above.
                 If Vocal.SelectedIndex = 1 And original.SelectedIndex = 1 Then
-                    アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and Vocal IS NULL and 原曲アレンジの程度 IS NULL" & circle_esc_test & genre_esc & "and Vocal IS NULL and 原曲アレンジの程度 IS NULL"
+                    アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and Vocal IS NULL and 原曲アレンジの程度 IS NULL" & ruby_esc & genre_esc & "and Vocal IS NULL and 原曲アレンジの程度 IS NULL"
                 ElseIf original.SelectedIndex = 1 Then
-                    アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "'and 原曲アレンジの程度 IS NULL" & circle_esc_test & genre_esc & " and Vocal Like'" & Vocal.Text & "'and 原曲アレンジの程度 IS NULL"
+                    アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "'and 原曲アレンジの程度 IS NULL" & ruby_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "'and 原曲アレンジの程度 IS NULL"
                 ElseIf Vocal.SelectedIndex = 1 Then
-                    アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and Vocal IS NULL and 原曲アレンジの程度 Like'*" & original.Text & "*'" & circle_esc_test & genre_esc & "and Vocal IS NULL and 原曲アレンジの程度 Like'*" & original.Text & "*'"
+                    アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and Vocal IS NULL and 原曲アレンジの程度 Like'*" & original.Text & "*'" & ruby_esc & genre_esc & "and Vocal IS NULL and 原曲アレンジの程度 Like'*" & original.Text & "*'"
                 Else
-                    アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "' and 原曲アレンジの程度 Like'*" & original.Text & "*'" & circle_esc_test & genre_esc & " and Vocal Like'" & Vocal.Text & "' and 原曲アレンジの程度 Like'*" & original.Text & "*'"
+                    アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "' and 原曲アレンジの程度 Like'*" & original.Text & "*'" & ruby_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "' and 原曲アレンジの程度 Like'*" & original.Text & "*'"
                 End If
             End If
         End If

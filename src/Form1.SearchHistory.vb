@@ -20,12 +20,12 @@ Partial Public Class Form1
         End If
         If System.IO.File.Exists(".\search_log/circle.dat") Then
         Else
-            cc1 = ""
+            last_circle = ""
             System.IO.File.WriteAllText(".\search_log/circle.dat", "", System.Text.Encoding.GetEncoding("Shift-JIS"))
         End If
-        ' Entries are read from the file only on the first Enter. tl1 stays True afterwards, so
+        ' Entries are read from the file only on the first Enter. circle_log_loaded stays True afterwards, so
         ' entering again does not add duplicate items.
-        If tl1 = True Then
+        If circle_log_loaded = True Then
         Else
             ' Code page 932 is Shift-JIS, the same encoding the file is written with.
             Dim reader As New StreamReader(".\search_log/circle.dat", System.Text.Encoding.GetEncoding(932))
@@ -34,17 +34,17 @@ Partial Public Class Form1
                 circle.Items.Add(reader.ReadLine)
             Loop
             reader.Close()
-            tl1 = True
+            circle_log_loaded = True
         End If
     End Sub
 
     ''' <summary>
-    ''' tl1 is left True, so the next Enter does not reload the emptied file.
+    ''' circle_log_loaded is left True, so the next Enter does not reload the emptied file.
     ''' </summary>
     Private Sub circle_clear_Click(sender As System.Object, e As System.EventArgs) Handles circle_clear.Click
         System.IO.File.WriteAllText(".\search_log/circle.dat", "", System.Text.Encoding.GetEncoding("Shift-JIS"))
         circle.Items.Clear()
-        cc1 = ""
+        last_circle = ""
         My.Settings.circle__search_log = ""
         My.Settings.Save()
     End Sub
@@ -61,25 +61,25 @@ Partial Public Class Form1
         End If
         If System.IO.File.Exists(".\search_log/genre.dat") Then
         Else
-            cc2 = ""
+            last_genre = ""
             System.IO.File.WriteAllText(".\search_log/genre.dat", "", System.Text.Encoding.GetEncoding("Shift-JIS"))
         End If
-        ' Same one-time load as the circle box, guarded by tl2.
-        If tl2 = True Then
+        ' Same one-time load as the circle box, guarded by genre_log_loaded.
+        If genre_log_loaded = True Then
         Else
             Dim reader As New StreamReader(".\search_log/genre.dat", System.Text.Encoding.GetEncoding(932))
             Do While reader.Peek > -1
                 genre.Items.Add(reader.ReadLine)
             Loop
             reader.Close()
-            tl2 = True
+            genre_log_loaded = True
         End If
     End Sub
 
     Private Sub genre_clear_Click(sender As System.Object, e As System.EventArgs) Handles genre_clear.Click
         System.IO.File.WriteAllText(".\search_log/genre.dat", "", System.Text.Encoding.GetEncoding("Shift-JIS"))
         genre.Items.Clear()
-        cc2 = ""
+        last_genre = ""
         My.Settings.genre__search_log = ""
         My.Settings.Save()
     End Sub

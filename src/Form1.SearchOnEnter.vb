@@ -13,7 +13,7 @@ Partial Public Class Form1
             ' filter.
             circle_esc = ""
             genre_esc = ""
-            circle_esc_test = ""
+            ruby_esc = ""
 
 
             ' The log folder must exist before the history files are created or written, or those
@@ -47,10 +47,10 @@ Partial Public Class Form1
             End If
 
 
-            ' cc1 holds the last name recorded, so pressing Enter again on the same text, or on
+            ' last_circle holds the last name recorded, so pressing Enter again on the same text, or on
             ' empty text, leaves the history and settings untouched.
-            If circle.Text <> "" AndAlso circle.Text <> cc1 Then
-                cc1 = circle.Text
+            If circle.Text <> "" AndAlso circle.Text <> last_circle Then
+                last_circle = circle.Text
                 ' The last search is kept in the application settings, apart from the history
                 ' file.
                 My.Settings.circle__search_log = circle.Text
@@ -85,10 +85,10 @@ Partial Public Class Form1
                 End If
             End If
 
-            ' The genre history is handled the same way as the name history, using cc2, the genre
+            ' The genre history is handled the same way as the name history, using last_genre, the genre
             ' settings entry and genre.dat.
-            If genre.Text <> "" AndAlso genre.Text <> cc2 Then
-                cc2 = genre.Text
+            If genre.Text <> "" AndAlso genre.Text <> last_genre Then
+                last_genre = genre.Text
                 My.Settings.genre__search_log = genre.Text
                 My.Settings.Save()
                 If genre.Items.Count >= list_max Then
@@ -129,7 +129,7 @@ Partial Public Class Form1
             genre_esc = Replace(Replace(genre_esc, "*", "[*]"), "%", "[%]")
             ' Keep a copy of the escaped name before circle_esc is rebuilt into a clause. The
             ' reading clause below is built from this copy.
-            circle_esc_test = circle_esc
+            ruby_esc = circle_esc
             If circle.Text <> "" Then
                 Dim circle_replace As String
                 circle_replace = circle_esc
@@ -156,51 +156,51 @@ Partial Public Class Form1
                 Next i
             End If
             If genre.Text <> "" Then
-                Dim [try] As Integer
-                [try] = 0
-                Dim transform_genre_esc As String
-                transform_genre_esc = genre_esc
+                Dim start As Integer
+                start = 0
+                Dim genre_replace As String
+                genre_replace = genre_esc
                 genre_esc = Nothing
-                transform_genre_esc = Replace(transform_genre_esc, "　", " ")
-                Dim transform_spl() As String = transform_genre_esc.Split(" "c)
+                genre_replace = Replace(genre_replace, "　", " ")
+                Dim spl_genre() As String = genre_replace.Split(" "c)
 
                 'スペースで区切られた文字列の要素数
-                Dim transform_cnt As Integer = transform_spl.Length
-                Dim transform_tr As String
+                Dim cnt_genre As Integer = spl_genre.Length
+                Dim tr_genre As String
                 ' With a name search present, every genre term gets a leading " and" so the clause
                 ' can be appended to the name clause. Without one, the first term stands bare and
                 ' the loop starts at 1. Example: "x y" alone gives "ジャンル Like'*x*' and ジャンル
                 ' Like'*y*'".
                 If circle.Text = "" Then
-                    transform_tr = transform_spl(0)
-                    genre_esc = genre_esc & "ジャンル Like'*" & transform_tr & "*'"
-                    [try] = [try] + 1
+                    tr_genre = spl_genre(0)
+                    genre_esc = genre_esc & "ジャンル Like'*" & tr_genre & "*'"
+                    start = start + 1
                 End If
-                Dim transform_i As Integer
-                For transform_i = [try] To transform_cnt - 1
-                    Dim transform_v As String = transform_spl(transform_i)
-                    genre_esc = genre_esc & " and ジャンル Like'*" & transform_v & "*'"
-                Next transform_i
+                Dim i_genre As Integer
+                For i_genre = start To cnt_genre - 1
+                    Dim v_genre As String = spl_genre(i_genre)
+                    genre_esc = genre_esc & " and ジャンル Like'*" & v_genre & "*'"
+                Next i_genre
             End If
 
             If circle.Text <> "" Then
-                Dim circle_replace_test As String
-                circle_replace_test = circle_esc_test
-                circle_esc_test = Nothing
-                circle_replace_test = Replace(circle_replace_test, "　", " ")
-                Dim spl_test() As String = circle_replace_test.Split(" "c)
-                Dim cnt_test As Integer = spl_test.Length
-                Dim tr_test As String
-                tr_test = spl_test(0)
+                Dim ruby_replace As String
+                ruby_replace = ruby_esc
+                ruby_esc = Nothing
+                ruby_replace = Replace(ruby_replace, "　", " ")
+                Dim spl_ruby() As String = ruby_replace.Split(" "c)
+                Dim cnt_ruby As Integer = spl_ruby.Length
+                Dim tr_ruby As String
+                tr_ruby = spl_ruby(0)
                 ' This clause starts with " or " so it can follow the name clause. For "a b" the
                 ' result is "サークル名 Like'*a*' and サークル名 Like'*b*' or ふりがな Like'*a*' and ふりがな
                 ' Like'*b*'", matching rows whose name or whose reading holds every term.
-                circle_esc_test = circle_esc_test & " or ふりがな Like'*" & tr_test & "*'"
-                Dim i_test As Integer
-                For i_test = 1 To cnt_test - 1
-                    Dim v_test As String = spl_test(i_test)
-                    circle_esc_test = circle_esc_test & " and ふりがな Like'*" & v_test & "*'"
-                Next i_test
+                ruby_esc = ruby_esc & " or ふりがな Like'*" & tr_ruby & "*'"
+                Dim i_ruby As Integer
+                For i_ruby = 1 To cnt_ruby - 1
+                    Dim v_ruby As String = spl_ruby(i_ruby)
+                    ruby_esc = ruby_esc & " and ふりがな Like'*" & v_ruby & "*'"
+                Next i_ruby
             End If
             ' Each branch picks the filter from which of the four inputs are set, and the first
             ' matching branch wins, so their order matters. A SelectedIndex of -1 (nothing picked)
@@ -210,16 +210,16 @@ Partial Public Class Form1
             ' binds tighter than "or", conditions are repeated on both sides of the reading "or"
             ' so each alternative carries them.
             If genre.Text = "" AndAlso Vocal.SelectedIndex = -1 AndAlso original.SelectedIndex = -1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & circle_esc_test
+                アレンジサークルリストBindingSource.Filter = circle_esc & ruby_esc
 
             ElseIf genre.Text = "" AndAlso Vocal.SelectedIndex = -1 AndAlso original.SelectedIndex = 0 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & circle_esc_test
+                アレンジサークルリストBindingSource.Filter = circle_esc & ruby_esc
 
             ElseIf genre.Text = "" AndAlso Vocal.SelectedIndex = 0 AndAlso original.SelectedIndex = -1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & circle_esc_test
+                アレンジサークルリストBindingSource.Filter = circle_esc & ruby_esc
 
             ElseIf genre.Text = "" AndAlso Vocal.SelectedIndex = 0 AndAlso original.SelectedIndex = 0 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & circle_esc_test
+                アレンジサークルリストBindingSource.Filter = circle_esc & ruby_esc
 
             ElseIf circle.Text = "" AndAlso Vocal.SelectedIndex = -1 AndAlso original.SelectedIndex = -1 Then
                 アレンジサークルリストBindingSource.Filter = genre_esc
@@ -257,40 +257,40 @@ Partial Public Class Form1
                 アレンジサークルリストBindingSource.Filter = "原曲アレンジの程度 LIKE'*" & original.Text & "*'"
 
             ElseIf Vocal.SelectedIndex = -1 AndAlso original.SelectedIndex = -1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & circle_esc_test & genre_esc
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & ruby_esc & genre_esc
 
             ElseIf Vocal.SelectedIndex = -1 AndAlso original.SelectedIndex = 0 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & circle_esc_test & genre_esc
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & ruby_esc & genre_esc
 
             ElseIf Vocal.SelectedIndex = 0 AndAlso original.SelectedIndex = -1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & circle_esc_test & genre_esc
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & ruby_esc & genre_esc
 
             ElseIf Vocal.SelectedIndex = 0 AndAlso original.SelectedIndex = 0 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & circle_esc_test & genre_esc
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & ruby_esc & genre_esc
 
             ElseIf genre.Text = "" AndAlso original.SelectedIndex = -1 AndAlso Vocal.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL" & circle_esc_test & " and Vocal IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL" & ruby_esc & " and Vocal IS NULL"
 
             ElseIf genre.Text = "" AndAlso original.SelectedIndex = 0 AndAlso Vocal.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL" & circle_esc_test & " and Vocal IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL" & ruby_esc & " and Vocal IS NULL"
 
             ElseIf genre.Text = "" AndAlso original.SelectedIndex = -1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "'" & circle_esc_test & " and Vocal Like'" & Vocal.Text & "'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "'" & ruby_esc & " and Vocal Like'" & Vocal.Text & "'"
 
             ElseIf genre.Text = "" AndAlso original.SelectedIndex = 0 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "'" & circle_esc_test & " and Vocal Like'" & Vocal.Text & "'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "'" & ruby_esc & " and Vocal Like'" & Vocal.Text & "'"
 
             ElseIf genre.Text = "" AndAlso Vocal.SelectedIndex = -1 AndAlso original.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 IS NULL" & circle_esc_test & " and 原曲アレンジの程度 IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 IS NULL" & ruby_esc & " and 原曲アレンジの程度 IS NULL"
 
             ElseIf genre.Text = "" AndAlso Vocal.SelectedIndex = 0 AndAlso original.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 IS NULL" & circle_esc_test & " and 原曲アレンジの程度 IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 IS NULL" & ruby_esc & " and 原曲アレンジの程度 IS NULL"
 
             ElseIf genre.Text = "" AndAlso Vocal.SelectedIndex = -1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'" & circle_esc_test & " and 原曲アレンジの程度 Like'*" & original.Text & "*'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'" & ruby_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'"
 
             ElseIf genre.Text = "" AndAlso Vocal.SelectedIndex = 0 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'" & circle_esc_test & " and 原曲アレンジの程度 Like'*" & original.Text & "*'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'" & ruby_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'"
 
             ElseIf circle.Text = "" AndAlso original.SelectedIndex = -1 AndAlso Vocal.SelectedIndex = 1 Then
                 アレンジサークルリストBindingSource.Filter = genre_esc & "and Vocal IS NULL"
@@ -328,38 +328,38 @@ Partial Public Class Form1
                 アレンジサークルリストBindingSource.Filter = "Vocal LIKE'" & Vocal.Text & "' and 原曲アレンジの程度 Like'*" & original.Text & "*'"
 
             ElseIf original.SelectedIndex = -1 AndAlso Vocal.SelectedIndex = 1 AndAlso Vocal.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and Vocal IS NULL" & circle_esc_test & genre_esc & "and Vocal IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and Vocal IS NULL" & ruby_esc & genre_esc & "and Vocal IS NULL"
             ElseIf original.SelectedIndex = 0 AndAlso Vocal.SelectedIndex = 1 AndAlso Vocal.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and Vocal IS NULL" & circle_esc_test & genre_esc & "and Vocal IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and Vocal IS NULL" & ruby_esc & genre_esc & "and Vocal IS NULL"
 
             ElseIf original.SelectedIndex = -1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "'" & circle_esc_test & genre_esc & " and Vocal Like'" & Vocal.Text & "'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "'" & ruby_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "'"
 
             ElseIf original.SelectedIndex = 0 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "'" & circle_esc_test & genre_esc & " and Vocal Like'" & Vocal.Text & "'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "'" & ruby_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "'"
 
             ElseIf Vocal.SelectedIndex = -1 AndAlso original.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and 原曲アレンジの程度 IS NULL" & circle_esc_test & genre_esc & "and 原曲アレンジの程度 IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and 原曲アレンジの程度 IS NULL" & ruby_esc & genre_esc & "and 原曲アレンジの程度 IS NULL"
 
             ElseIf Vocal.SelectedIndex = 0 AndAlso original.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and 原曲アレンジの程度 IS NULL" & circle_esc_test & genre_esc & "and 原曲アレンジの程度 IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and 原曲アレンジの程度 IS NULL" & ruby_esc & genre_esc & "and 原曲アレンジの程度 IS NULL"
 
             ElseIf Vocal.SelectedIndex = -1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'" & circle_esc_test & genre_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'" & ruby_esc & genre_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'"
 
             ElseIf Vocal.SelectedIndex = 0 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'" & circle_esc_test & genre_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'" & ruby_esc & genre_esc & " and 原曲アレンジの程度 Like'*" & original.Text & "*'"
 
             ElseIf genre.Text = "" AndAlso Vocal.SelectedIndex = 1 AndAlso original.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL and 原曲アレンジの程度 IS NULL" & circle_esc_test & "and Vocal IS NULL and 原曲アレンジの程度 IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL and 原曲アレンジの程度 IS NULL" & ruby_esc & "and Vocal IS NULL and 原曲アレンジの程度 IS NULL"
             ElseIf genre.Text = "" AndAlso Vocal.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL and 原曲アレンジの程度 Like'*" & original.Text & "*'" & circle_esc_test & "and Vocal IS NULL and 原曲アレンジの程度 Like'*" & original.Text & "*'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & "and Vocal IS NULL and 原曲アレンジの程度 Like'*" & original.Text & "*'" & ruby_esc & "and Vocal IS NULL and 原曲アレンジの程度 Like'*" & original.Text & "*'"
 
             ElseIf genre.Text = "" AndAlso original.SelectedIndex = 1 Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "'and 原曲アレンジの程度 IS NULL" & circle_esc_test & " and Vocal Like'" & Vocal.Text & "'and 原曲アレンジの程度 IS NULL"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "'and 原曲アレンジの程度 IS NULL" & ruby_esc & " and Vocal Like'" & Vocal.Text & "'and 原曲アレンジの程度 IS NULL"
 
             ElseIf genre.Text = "" Then
-                アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "' and 原曲アレンジの程度 Like'*" & original.Text & "*'" & circle_esc_test & " and Vocal Like'" & Vocal.Text & "' and 原曲アレンジの程度 Like'*" & original.Text & "*'"
+                アレンジサークルリストBindingSource.Filter = circle_esc & " and Vocal Like'" & Vocal.Text & "' and 原曲アレンジの程度 Like'*" & original.Text & "*'" & ruby_esc & " and Vocal Like'" & Vocal.Text & "' and 原曲アレンジの程度 Like'*" & original.Text & "*'"
 
             ElseIf circle.Text = "" AndAlso Vocal.SelectedIndex = 1 AndAlso original.SelectedIndex = 1 Then
                 アレンジサークルリストBindingSource.Filter = genre_esc & "and Vocal IS NULL and 原曲アレンジの程度 IS NULL"
@@ -385,14 +385,14 @@ Partial Public Class Form1
                 If circle.Text = "" AndAlso genre.Text = "" AndAlso Vocal.SelectedIndex = 0 AndAlso original.SelectedIndex = 0 Then
 
                 ElseIf Vocal.SelectedIndex = 1 AndAlso original.SelectedIndex = 1 Then
-                    アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and Vocal IS NULL and 原曲アレンジの程度 IS NULL" & circle_esc_test & genre_esc & "and Vocal IS NULL and 原曲アレンジの程度 IS NULL"
+                    アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and Vocal IS NULL and 原曲アレンジの程度 IS NULL" & ruby_esc & genre_esc & "and Vocal IS NULL and 原曲アレンジの程度 IS NULL"
                 ElseIf original.SelectedIndex = 1 Then
-                    アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "'and 原曲アレンジの程度 IS NULL" & circle_esc_test & genre_esc & " and Vocal Like'" & Vocal.Text & "'and 原曲アレンジの程度 IS NULL"
+                    アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "'and 原曲アレンジの程度 IS NULL" & ruby_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "'and 原曲アレンジの程度 IS NULL"
 
                 ElseIf Vocal.SelectedIndex = 1 Then
-                    アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and Vocal IS NULL and 原曲アレンジの程度 Like'*" & original.Text & "*'" & circle_esc_test & genre_esc & "and Vocal IS NULL and 原曲アレンジの程度 Like'*" & original.Text & "*'"
+                    アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & "and Vocal IS NULL and 原曲アレンジの程度 Like'*" & original.Text & "*'" & ruby_esc & genre_esc & "and Vocal IS NULL and 原曲アレンジの程度 Like'*" & original.Text & "*'"
                 Else
-                    アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "' and 原曲アレンジの程度 Like'*" & original.Text & "*'" & circle_esc_test & genre_esc & " and Vocal Like'" & Vocal.Text & "' and 原曲アレンジの程度 Like'*" & original.Text & "*'"
+                    アレンジサークルリストBindingSource.Filter = circle_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "' and 原曲アレンジの程度 Like'*" & original.Text & "*'" & ruby_esc & genre_esc & " and Vocal Like'" & Vocal.Text & "' and 原曲アレンジの程度 Like'*" & original.Text & "*'"
 
                 End If
             End If

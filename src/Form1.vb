@@ -37,23 +37,23 @@ Partial Class Form1
     Friend WithEvents DataGridViewTextBoxColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents DataGridViewTextBoxColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
 
-    Public tl1 As Boolean = False
-    Public tl2 As Boolean = False
-    Public tl3 As Boolean = False
-    Public tl4 As Boolean = False
+    Public circle_log_loaded As Boolean = False
+    Public genre_log_loaded As Boolean = False
+    Public all_search_log_loaded As Boolean = False
+    Public memo_log_loaded As Boolean = False
     ''' <summary>
     ''' These settings are read once, when the form is created. Later changes to My.Settings are not
     ''' seen in these fields unless they are assigned again.
     ''' </summary>
-    Public cc1 As String = My.Settings.circle__search_log
-    Public cc2 As String = My.Settings.genre__search_log
-    Public cc3 As String = My.Settings.all_search__search_log
-    Public cc4 As String = My.Settings.memo__search_log
+    Public last_circle As String = My.Settings.circle__search_log
+    Public last_genre As String = My.Settings.genre__search_log
+    Public last_all_search As String = My.Settings.all_search__search_log
+    Public last_memo As String = My.Settings.memo__search_log
     Public list_max As Integer = My.Settings.search_log
-    Public Open_test As String = My.Settings.Open_URL
+    Public Open_browser As String = My.Settings.Open_URL
     Private circle_esc As String
     Private genre_esc As String
-    Private circle_esc_test As String
+    Private ruby_esc As String
     Private memo_esc As String
     Private term_esc As String
     Private cd_esc As String

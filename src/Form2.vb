@@ -33,33 +33,33 @@ Public Class Form2
 
         Else
             ' A newly created empty file resets its matching field to an empty string.
-            Form1.cc1 = ""
+            Form1.last_circle = ""
             File.WriteAllText(".\search_log/circle.dat", "", System.Text.Encoding.GetEncoding("Shift-JIS"))
         End If
 
         'Genre.datが存在しない場合「.\search_log」に生成
         If File.Exists(".\search_log/genre.dat") Then
         Else
-            Form1.cc2 = ""
+            Form1.last_genre = ""
             File.WriteAllText(".\search_log/genre.dat", "", System.Text.Encoding.GetEncoding("Shift-JIS"))
         End If
 
         'all.datが存在しない場合「.\search_log」に生成
         If File.Exists(".\search_log/all.dat") Then
         Else
-            Form1.cc3 = ""
+            Form1.last_all_search = ""
             File.WriteAllText(".\search_log/all.dat", "", System.Text.Encoding.GetEncoding("Shift-JIS"))
         End If
 
         'memo.datが存在しない場合「.\search_log」に生成
         If File.Exists(".\search_log/memo.dat") Then
         Else
-            Form1.cc4 = ""
+            Form1.last_memo = ""
             File.WriteAllText(".\search_log/memo.dat", "", System.Text.Encoding.GetEncoding("Shift-JIS"))
         End If
 
         'datファイルが読み込まれているかどうかを調べるフラグ
-        If Form1.tl1 = False Then
+        If Form1.circle_log_loaded = False Then
             ' Code page 932 is the same Shift-JIS encoding the files are written in, so entries
             ' read back unchanged.
             Dim sr1 As New System.IO.StreamReader( _
@@ -69,39 +69,39 @@ Public Class Form2
                 Form1.circle.Items.Add(sr1.ReadLine)
             Loop
             sr1.Close()
-            Form1.tl1 = True
+            Form1.circle_log_loaded = True
         End If
 
         ' The tl flags make each file load only once. Loading it again would add every line to the
         ' list a second time.
-        If Form1.tl2 = False Then
+        If Form1.genre_log_loaded = False Then
             Dim sr2 As New System.IO.StreamReader( _
                 ".\search_log/genre.dat", System.Text.Encoding.GetEncoding(932))
             Do While sr2.Peek() > -1
                 Form1.genre.Items.Add(sr2.ReadLine)
             Loop
             sr2.Close()
-            Form1.tl2 = True
+            Form1.genre_log_loaded = True
         End If
 
-        If Form1.tl3 = False Then
+        If Form1.all_search_log_loaded = False Then
             Dim sr3 As New System.IO.StreamReader( _
                 ".\search_log/all.dat", System.Text.Encoding.GetEncoding(932))
             Do While sr3.Peek() > -1
                 Form1.all_search.Items.Add(sr3.ReadLine)
             Loop
             sr3.Close()
-            Form1.tl3 = True
+            Form1.all_search_log_loaded = True
         End If
 
-        If Form1.tl4 = False Then
+        If Form1.memo_log_loaded = False Then
             Dim sr3 As New System.IO.StreamReader( _
                 ".\search_log/memo.dat", System.Text.Encoding.GetEncoding(932))
             Do While sr3.Peek() > -1
                 Form1.memo.Items.Add(sr3.ReadLine)
             Loop
             sr3.Close()
-            Form1.tl4 = True
+            Form1.memo_log_loaded = True
         End If
 
         '履歴の最大件数をSettingに書き込み(.Save())
@@ -178,8 +178,8 @@ Public Class Form2
         sw_me.Close()
 
         '既定のブラウザをSettingに書き込み
-        Form1.Open_test = TextBox1.Text
-        Form3.Open_test = TextBox1.Text
+        Form1.Open_browser = TextBox1.Text
+        Form3.Open_browser = TextBox1.Text
         ' The text is saved as is, even when it is empty.
         My.Settings.Open_URL = TextBox1.Text
         My.Settings.Save()

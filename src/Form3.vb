@@ -1,5 +1,5 @@
 Public Class Form3
-    Public Open_test As String = My.Settings.Open_URL
+    Public Open_browser As String = My.Settings.Open_URL
     Private Sub アレンジサークルリストBindingNavigatorSaveItem_Click(sender As Object, e As EventArgs) Handles アレンジサークルリストBindingNavigatorSaveItem.Click
         If サークル名TextBox.Text <> "" Then
             Dim err As Boolean = False
@@ -112,9 +112,9 @@ Public Class Form3
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' When the Open_URL setting is non-empty, it names the program that opens the URL.
         ' Otherwise a non-empty URL is started through the shell's default handler.
-        If Open_test <> "" Then
+        If Open_browser <> "" Then
 
-            System.Diagnostics.Process.Start(Open_test, URLTextBox.Text)
+            System.Diagnostics.Process.Start(Open_browser, URLTextBox.Text)
         ElseIf URLTextBox.Text <> "" Then
             System.Diagnostics.Process.Start(URLTextBox.Text)
         End If

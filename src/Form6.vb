@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class Form6
 
-    Public Open_test As String = My.Settings.Open_URL
+    Public Open_browser As String = My.Settings.Open_URL
 
     Private Sub アレンジサークルリストBindingNavigatorSaveItem_Click(sender As Object, e As EventArgs) Handles アレンジサークルリストBindingNavigatorSaveItem.Click
 

@@ -156,7 +156,7 @@ Public Class DialogTests
                                                                         End Sub)
                  Assert.Equal({"c", "b"}, f.circle.Items.Cast(Of String))
                  Assert.Equal("c" & vbCrLf & "b" & vbCrLf, File.ReadAllText("search_log/memo.dat", Encoding.GetEncoding(932)))
-                 Assert.Equal("/usr/bin/browser", f.Open_test)
+                 Assert.Equal("/usr/bin/browser", f.Open_browser)
                  MySettings.Default.Reload()
                  Assert.Equal({"2", "/usr/bin/browser"}, {CStr(MySettings.Default.search_log), MySettings.Default.Open_URL})
                  WithDialog(Sub() f.設定ToolStripMenuItem.PerformClick(), Sub(d)

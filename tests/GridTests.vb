@@ -147,7 +147,7 @@ Public Class GridTests
     Public Sub ClickOnAUrlHandsItToTheBrowserOfTheSettings()
         OnUi(Sub()
                  Dim f = Main(Alpha, Beta, {Nothing, "Delta", Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing, Nothing})
-                 f.Open_test = BrowserStandIn()
+                 f.Open_browser = BrowserStandIn()
                  Dim g = f.アレンジサークルリストDataGridView
                  g.CurrentCell = g(4, 0)
                  ' A header click, as .NET raises it (Mono raises none for headers).
