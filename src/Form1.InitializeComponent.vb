@@ -86,10 +86,10 @@ Partial Public Class Form1
         Me.ColorDialog1 = New System.Windows.Forms.ColorDialog()
         Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog()
         Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataGridViewTextBoxColumn2 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.DataGridViewCheckBoxColumn2 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
         Me.DataGridViewTextBoxColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DataGridViewTextBoxColumn4 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataGridViewTextBoxColumn5 = New System.Windows.Forms.DataGridViewLinkColumn()
+        Me.DataGridViewLinkColumn5 = New System.Windows.Forms.DataGridViewLinkColumn()
         Me.DataGridViewTextBoxColumn6 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DataGridViewTextBoxColumn7 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.DataGridViewTextBoxColumn8 = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -265,7 +265,7 @@ Partial Public Class Form1
             Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         Me.アレンジサークルリストDataGridView.AutoGenerateColumns = False
         Me.アレンジサークルリストDataGridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.アレンジサークルリストDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn1, Me.DataGridViewTextBoxColumn2, Me.DataGridViewTextBoxColumn3, Me.DataGridViewTextBoxColumn4, Me.DataGridViewTextBoxColumn5, Me.DataGridViewTextBoxColumn6, Me.DataGridViewTextBoxColumn7, Me.DataGridViewTextBoxColumn8, Me.DataGridViewTextBoxColumn9, Me.DataGridViewTextBoxColumn10, Me.DataGridViewTextBoxColumn11})
+        Me.アレンジサークルリストDataGridView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn1, Me.DataGridViewCheckBoxColumn2, Me.DataGridViewTextBoxColumn3, Me.DataGridViewTextBoxColumn4, Me.DataGridViewLinkColumn5, Me.DataGridViewTextBoxColumn6, Me.DataGridViewTextBoxColumn7, Me.DataGridViewTextBoxColumn8, Me.DataGridViewTextBoxColumn9, Me.DataGridViewTextBoxColumn10, Me.DataGridViewTextBoxColumn11})
         Me.アレンジサークルリストDataGridView.ContextMenuStrip = Me.ContextMenuStrip1
         Me.アレンジサークルリストDataGridView.DataSource = Me.アレンジサークルリストBindingSource
         Me.アレンジサークルリストDataGridView.Location = New System.Drawing.Point(213, 28)
@@ -819,15 +819,15 @@ Partial Public Class Form1
         Me.DataGridViewTextBoxColumn1.ReadOnly = True
         Me.DataGridViewTextBoxColumn1.Width = 40
         '
-        'DataGridViewTextBoxColumn2
+        'DataGridViewCheckBoxColumn2
         '
-        Me.DataGridViewTextBoxColumn2.DataPropertyName = "pin"
-        Me.DataGridViewTextBoxColumn2.HeaderText = "pin"
-        Me.DataGridViewTextBoxColumn2.Name = "DataGridViewTextBoxColumn2"
-        Me.DataGridViewTextBoxColumn2.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.DataGridViewTextBoxColumn2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
-        Me.DataGridViewTextBoxColumn2.CellTemplate = New PinCheckBoxCell()
-        Me.DataGridViewTextBoxColumn2.Width = 25
+        Me.DataGridViewCheckBoxColumn2.DataPropertyName = "pin"
+        Me.DataGridViewCheckBoxColumn2.HeaderText = "pin"
+        Me.DataGridViewCheckBoxColumn2.Name = "DataGridViewCheckBoxColumn2"
+        Me.DataGridViewCheckBoxColumn2.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DataGridViewCheckBoxColumn2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.DataGridViewCheckBoxColumn2.CellTemplate = New PinCheckBoxCell()
+        Me.DataGridViewCheckBoxColumn2.Width = 25
         '
         'DataGridViewTextBoxColumn3
         '
@@ -843,13 +843,13 @@ Partial Public Class Form1
         Me.DataGridViewTextBoxColumn4.MaxInputLength = 255
         Me.DataGridViewTextBoxColumn4.Name = "DataGridViewTextBoxColumn4"
         '
-        'DataGridViewTextBoxColumn5
+        'DataGridViewLinkColumn5
         '
-        Me.DataGridViewTextBoxColumn5.DataPropertyName = "URL"
-        Me.DataGridViewTextBoxColumn5.HeaderText = "URL"
-        Me.DataGridViewTextBoxColumn5.Name = "DataGridViewTextBoxColumn5"
-        Me.DataGridViewTextBoxColumn5.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.DataGridViewTextBoxColumn5.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.DataGridViewLinkColumn5.DataPropertyName = "URL"
+        Me.DataGridViewLinkColumn5.HeaderText = "URL"
+        Me.DataGridViewLinkColumn5.Name = "DataGridViewLinkColumn5"
+        Me.DataGridViewLinkColumn5.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DataGridViewLinkColumn5.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
         '
         'DataGridViewTextBoxColumn6
         '

@@ -38,10 +38,9 @@ Partial Public Class Form1
         Dim senderGrid As DataGridView = DirectCast(sender, System.Windows.Forms.DataGridView)
 
 
-        ' The check uses the column's Name, not its header text. This column is the link column
-        ' despite its name, so renaming it stops links from opening. A header click (row -1) and
+        ' The check uses the link column's Name, not its header text. A header click (row -1) and
         ' an empty or null link open nothing.
-        If senderGrid.Columns(e.ColumnIndex).Name = "DataGridViewTextBoxColumn5" AndAlso e.RowIndex <> -1 AndAlso senderGrid(e.ColumnIndex, e.RowIndex).Value & "" <> "" Then
+        If senderGrid.Columns(e.ColumnIndex).Name = "DataGridViewLinkColumn5" AndAlso e.RowIndex <> -1 AndAlso senderGrid(e.ColumnIndex, e.RowIndex).Value & "" <> "" Then
             ' In VB a Nothing string compares equal to "", so an unset browser path also falls
             ' through to the system default.
             If Open_browser <> "" Then
