@@ -5,12 +5,7 @@ Imports System.IO
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Disable Warning BC42105 ' 関数は、すべてのコード パスの値を返すとはかぎりません
-#Disable Warning BC42105 ' 関数は、すべてのコード パスの値を返すとはかぎりません
-
     Public Sub SearchText_DropDown(sender As System.Object, e As System.EventArgs) Handles circle.Enter
-#Enable Warning BC42105 ' 関数は、すべてのコード パスの値を返すとはかぎりません
-#Enable Warning BC42105 ' 関数は、すべてのコード パスの値を返すとはかぎりません
         ' The folder must exist before WriteAllText below, which does not create directories. The
         ' relative path resolves against the current working directory.
         If System.IO.Directory.Exists(".\search_log") Then
@@ -48,12 +43,8 @@ Partial Public Class Form1
         My.Settings.circle__search_log = ""
         My.Settings.Save()
     End Sub
-#Disable Warning BC42105 ' 関数は、すべてのコード パスの値を返すとはかぎりません
-#Disable Warning BC42105 ' 関数は、すべてのコード パスの値を返すとはかぎりません
 
     Public Sub SearchText_DropDown2(sender As System.Object, e As System.EventArgs) Handles genre.Enter
-#Enable Warning BC42105 ' 関数は、すべてのコード パスの値を返すとはかぎりません
-#Enable Warning BC42105 ' 関数は、すべてのコード パスの値を返すとはかぎりません
         If System.IO.Directory.Exists(".\search_log") Then
         Else
             Dim testDirInfo As DirectoryInfo = New DirectoryInfo(".\search_log")
