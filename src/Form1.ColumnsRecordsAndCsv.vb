@@ -127,6 +127,9 @@ Partial Public Class Form1
             ' This limits Form3's binding source to the row with this ID before the dialog opens.
             Form3.アレンジサークルリストBindingSource.Filter = "ID ='" & ID & "'"
 
+            ' Mono's grid begins editing the cell on the double click's second click; that edit is
+            ' dropped, or it would write the cell's old text over what the details save.
+            アレンジサークルリストDataGridView.CancelEdit()
             Form3.StartPosition = FormStartPosition.CenterParent
             Form3.ShowDialog()
 
@@ -414,12 +417,14 @@ Partial Public Class Form1
 
 
         '複数箇所に貼り付け
-        Dim myCell As DataGridViewCell
+        ' Each cell's record is taken before the first write: a write can move a record in a sorted
+        ' grid, and the grid then makes its rows anew.
+        Dim targets = アレンジサークルリストDataGridView.SelectedCells.Cast(Of DataGridViewCell).Select(Function(myCell) (Record:=CType(myCell.OwningRow.DataBoundItem, DataRowView), myCell.ColumnIndex)).ToList()
 
         ' The same text goes into every selected cell, whatever its column.
-        For Each myCell In アレンジサークルリストDataGridView.SelectedCells
-            アレンジサークルリストDataGridView(myCell.ColumnIndex, myCell.RowIndex).Value = DBNull.Value
-            アレンジサークルリストDataGridView(myCell.ColumnIndex, myCell.RowIndex).Value = str_clip
+        For Each target In targets
+            target.Record(target.ColumnIndex) = DBNull.Value
+            target.Record(target.ColumnIndex) = str_clip
         Next
 
     End Sub

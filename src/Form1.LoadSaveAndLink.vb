@@ -27,6 +27,20 @@ Partial Public Class Form1
         Me.アレンジサークルリストDataGridView.EndEdit()
     End Sub
 
+    ' Mono's grid makes its rows anew when a commit moves the record in a sorted list, while it
+    ' still holds the old cell: it commits the edit again to each row that comes under that cell,
+    ' or ends the program on the next click. The grid hears no list change from the commit until
+    ' the record's edit has ended, and then paints the rows again.
+    Private Sub アレンジサークルリストDataGridView_CellValidated(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles アレンジサークルリストDataGridView.CellValidated
+        Me.アレンジサークルリストBindingSource.RaiseListChangedEvents = Not Me.アレンジサークルリストDataGridView.IsCurrentCellInEditMode
+    End Sub
+
+    Private Sub アレンジサークルリストDataGridView_CellEndEdit(sender As System.Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles アレンジサークルリストDataGridView.CellEndEdit
+        Me.アレンジサークルリストBindingSource.EndEdit()
+        Me.アレンジサークルリストBindingSource.RaiseListChangedEvents = True
+        Me.アレンジサークルリストDataGridView.Invalidate()
+    End Sub
+
     Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.アレンジサークルリストTableAdapter.Fill(Me.Toho_arrange_circle_databaseDataSet.アレンジサークルリスト)
 

@@ -68,7 +68,10 @@ Public Class Form3
                     End If
                 Next
 
-                ' Grid columns 2 to 10 take the fields in the same order as this form.
+                ' Grid columns 2 to 10 take the fields in the same order as this form. The record is
+                ' held in an edit until all are written, so that a sorted grid keeps it at row j.
+                Dim record As DataRow = CType(Form1.アレンジサークルリストDataGridView.Rows(j).DataBoundItem, DataRowView).Row
+                record.BeginEdit()
                 Form1.アレンジサークルリストDataGridView.Item(2, j).Value = System.DBNull.Value
                 Form1.アレンジサークルリストDataGridView.Item(2, j).Value = サークル名TextBox.Text
                 Form1.アレンジサークルリストDataGridView.Item(3, j).Value = System.DBNull.Value
@@ -87,6 +90,7 @@ Public Class Form3
                 Form1.アレンジサークルリストDataGridView.Item(9, j).Value = 一言TextBox.Text
                 Form1.アレンジサークルリストDataGridView.Item(10, j).Value = System.DBNull.Value
                 Form1.アレンジサークルリストDataGridView.Item(10, j).Value = MemoTextBox.Text
+                record.EndEdit()
 
                 Me.Close()
             Else

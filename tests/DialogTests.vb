@@ -91,7 +91,8 @@ Public Class DialogTests
 
     Private Shared Sub Details(f As Form1, row As Integer, use As Action(Of Form3))
         Dim g = f.アレンジサークルリストDataGridView
-        g.CurrentCell = g(3, row)
+        ClickCell(g, 3, row)
+        ClickCell(g, 3, row)
         WithDialog(Sub() Raise(g, "OnCellDoubleClick", New DataGridViewCellEventArgs(3, row)), Sub(d) use(CType(d, Form3)))
     End Sub
 
@@ -108,6 +109,17 @@ Public Class DialogTests
                  Assert.Equal("変えた", f.アレンジサークルリストDataGridView(9, 1).Value)
                  f.アレンジサークルリストBindingNavigatorSaveItem.PerformClick()
                  Assert.Equal("2|False|Beta Star|べーた|http://b.example/|ジャズ||CD青|重視|変えた|赤", FileRows()(1))
+                 ' Sorted by サークル名, the last row's new name moves it to the top.
+                 Dim g = f.アレンジサークルリストDataGridView
+                 g.Sort(g.Columns(2), ComponentModel.ListSortDirection.Ascending)
+                 Details(f, 1, Sub(f3)
+                                   f3.サークル名TextBox.Text = "Alpha"
+                                   f3.アレンジサークルリストBindingNavigatorSaveItem.PerformClick()
+                               End Sub)
+                 Assert.Equal({"Alpha", "Beta Star"}, Names(f))
+                 f.アレンジサークルリストBindingNavigatorSaveItem.PerformClick()
+                 Assert.Equal({"1|True|Alpha|おぶらいえん|http://a.example/|ロック|女|CD赤|維持|一言A|赤 青",
+                               "2|False|Beta Star|べーた|http://b.example/|ジャズ||CD青|重視|変えた|赤"}, FileRows())
              End Sub)
     End Sub
 

@@ -39,6 +39,14 @@ Public Class GridTests
                  Assert.Equal({"O'Brien [x]"}, Names(f))
                  f.pin_extraction.PerformClick()
                  Assert.Equal(3, Names(f).Count)
+                 ' Sorted by pin, the first record, ticked, moves when another row is clicked.
+                 f = Main(Gamma, Alpha, Beta)
+                 Dim g = f.アレンジサークルリストDataGridView
+                 g.Sort(g.Columns(1), ComponentModel.ListSortDirection.Ascending)
+                 ClickCell(g, 1, 0)
+                 ClickCell(g, 5, 2)
+                 f.アレンジサークルリストBindingNavigatorSaveItem.PerformClick()
+                 Assert.Equal({"True", "True", "False"}, FileRows().Select(Function(r) r.Split("|"c)(1)))
              End Sub)
     End Sub
 
@@ -57,6 +65,14 @@ Public Class GridTests
                  f.アレンジサークルリストBindingNavigatorSaveItem.PerformClick()
                  Assert.Equal({"1|True|O'Brien [x]|おぶらいえん|http://a.example/|ロック|女|CD赤|維持|書きかけ|赤 青",
                                "2|False|Beta Star|べーた|http://b.example/|フュージョン||CD青|重視|青い空|赤"}, FileRows())
+                 ' Sorted by ふりがな, the edited row moves to the top when Enter commits it.
+                 g.Sort(g.Columns(3), ComponentModel.ListSortDirection.Ascending)
+                 g.CurrentCell = g(3, 1)
+                 g.BeginEdit(True)
+                 g.EditingControl.Text = "あ"
+                 PressEnter(g.EditingControl)
+                 f.アレンジサークルリストBindingNavigatorSaveItem.PerformClick()
+                 Assert.Equal({"おぶらいえん", "あ"}, FileRows().Select(Function(r) r.Split("|"c)(3)))
              End Sub)
     End Sub
 
@@ -120,6 +136,13 @@ Public Class GridTests
                  Next
                  WithDialog(Sub() f.その他の色ToolStripMenuItem.PerformClick(), Sub(d) d.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick())
                  Assert.Equal({Color.Black.ToArgb(), Color.Black.ToArgb()}, {g(9, 0).Style.BackColor.ToArgb(), g(9, 1).Style.BackColor.ToArgb()})
+                 ' Sorted by ふりがな, the pasted row moves away while it is written.
+                 g.Sort(g.Columns(3), ComponentModel.ListSortDirection.Ascending)
+                 g.ClearSelection()
+                 g(3, 1).Selected = True
+                 f.貼り付けToolStripMenuItem.PerformClick()
+                 Assert.Equal({"O'Brien [x]", "Beta Star"}, Names(f))
+                 Assert.Equal({"おぶらいえん", "貼った"}, {g(3, 0).Value, g(3, 1).Value})
              End Sub)
     End Sub
 

@@ -131,6 +131,15 @@ Module Helpers
         c.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {e})
     End Sub
 
+    ''' <summary>A left click in the middle of a grid cell, as the mouse makes it.</summary>
+    Public Sub ClickCell(g As DataGridView, column As Integer, row As Integer)
+        Dim bounds = g.GetCellDisplayRectangle(column, row, False)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, bounds.X + bounds.Width \ 2, bounds.Y + bounds.Height \ 2, 0)
+        For Each method In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            Raise(g, method, e)
+        Next
+    End Sub
+
     Public Sub PressEnter(c As Control)
         Raise(c, "OnKeyDown", New KeyEventArgs(Keys.Enter))
     End Sub
