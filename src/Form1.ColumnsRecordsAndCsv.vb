@@ -127,9 +127,9 @@ Partial Public Class Form1
             ' This limits Form3's binding source to the row with this ID before the dialog opens.
             Form3.アレンジサークルリストBindingSource.Filter = "ID ='" & ID & "'"
 
-            ' Mono's grid begins editing the cell on the double click's second click; that edit is
-            ' dropped, or it would write the cell's old text over what the details save.
-            アレンジサークルリストDataGridView.CancelEdit()
+            ' Mono's grid begins editing the cell on the double click's second click; the edit ends
+            ' here, or it would write the cell's old text over what the details save.
+            アレンジサークルリストDataGridView.EndEdit()
             Form3.StartPosition = FormStartPosition.CenterParent
             Form3.ShowDialog()
 
@@ -417,8 +417,10 @@ Partial Public Class Form1
 
 
         '複数箇所に貼り付け
-        ' Each cell's record is taken before the first write: a write can move a record in a sorted
-        ' grid, and the grid then makes its rows anew.
+        ' Mono's grid begins editing a cell clicked again; the edit ends first, or it would write
+        ' its old text to a row that moved. Each cell's record is taken before the first write: a
+        ' write can move a record in a sorted grid, and the grid then makes its rows anew.
+        アレンジサークルリストDataGridView.EndEdit()
         Dim targets = アレンジサークルリストDataGridView.SelectedCells.Cast(Of DataGridViewCell).Select(Function(myCell) (Record:=CType(myCell.OwningRow.DataBoundItem, DataRowView), myCell.ColumnIndex)).ToList()
 
         ' The same text goes into every selected cell, whatever its column.

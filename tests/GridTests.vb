@@ -136,10 +136,11 @@ Public Class GridTests
                  Next
                  WithDialog(Sub() f.その他の色ToolStripMenuItem.PerformClick(), Sub(d) d.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick())
                  Assert.Equal({Color.Black.ToArgb(), Color.Black.ToArgb()}, {g(9, 0).Style.BackColor.ToArgb(), g(9, 1).Style.BackColor.ToArgb()})
-                 ' Sorted by ふりがな, the pasted row moves away while it is written.
+                 ' Sorted by ふりがな, the pasted row moves away while it is written; the cell clicked
+                 ' twice is being edited.
                  g.Sort(g.Columns(3), ComponentModel.ListSortDirection.Ascending)
-                 g.ClearSelection()
-                 g(3, 1).Selected = True
+                 ClickCell(g, 3, 1)
+                 ClickCell(g, 3, 1)
                  f.貼り付けToolStripMenuItem.PerformClick()
                  Assert.Equal({"O'Brien [x]", "Beta Star"}, Names(f))
                  Assert.Equal({"おぶらいえん", "貼った"}, {g(3, 0).Value, g(3, 1).Value})
